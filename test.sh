@@ -1,0 +1,38 @@
+#!/usr/bin/env bash
+# Builds ZennoVo and runs every test on this machine: installs what is missing, makes the
+# certificates, starts Xvfb and the stand-in server of stubs/, runs dotnet test, stops what it
+# started by PID and prints "N passed, N failed".
+set -u
+cd "$(dirname "$0")"
+top=$PWD
+need=""
+command -v mono >/dev/null || need="$need mono-complete"
+command -v Xvfb >/dev/null || need="$need xvfb"
+command -v openssl >/dev/null || need="$need openssl"
+if [ -n "$need" ]; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null || exit 1
+fi
+work=$(mktemp -d)
+export ZENNOVO_CERTS=$work/certs XDG_CONFIG_HOME=$work/config MONO_IOMAP=all
+mkdir -p "$ZENNOVO_CERTS" && cd "$ZENNOVO_CERTS" || exit 1
+mk() { # name subject days: a self-signed certificate with its key, as .crt, .key and .p12
+  openssl req -x509 -newkey rsa:2048 -nodes -keyout "$1.key" -out "$1.crt" -days "$3" -subj "$2" ${4:+-addext "$4"} &&
+  openssl pkcs12 -export -legacy -in "$1.crt" -inkey "$1.key" -out "$1.p12" -passout pass:secret
+} 2>/dev/null
+mk server "/CN=127.0.0.1" 2 "subjectAltName=IP:127.0.0.1" || exit 1
+mk client "/CN=TestClient/O=TestOrg" 400 || exit 1
+mk expiring "/CN=ExpiringSoon/O=TestOrg" 10 || exit 1
+for c in client expiring; do certmgr -add -c -p secret My $c.p12 >/dev/null || exit 1; done
+cd "$top"
+dotnet build tests/ZennoVo.Tests.vbproj -v q -nologo >"$work/build.txt" 2>&1 || { cat "$work/build.txt"; exit 1; }
+display=:$((90 + RANDOM % 9))
+Xvfb $display -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 & xpid=$!
+export DISPLAY=$display
+sleep 1
+dotnet test tests/ZennoVo.Tests.vbproj --no-build -nologo 2>&1 | tee "$work/out.txt"
+kill $xpid 2>/dev/null; wait $xpid 2>/dev/null
+line=$(grep -E "(Passed|Failed)!" "$work/out.txt" | tail -1 | sed -E 's/.*Failed: *([0-9]+), Passed: *([0-9]+), Skipped: *([0-9]+).*/\2 passed, \1 failed, \3 skipped/')
+rm -rf "$work"
+[ -n "$line" ] || { echo "0 passed, 1 failed"; exit 1; }
+echo "$line"
+case "$line" in *" 0 failed"*) exit 0 ;; *) exit 1 ;; esac
