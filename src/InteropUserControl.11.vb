@@ -30,6 +30,13 @@ Partial Public Class InteropUserControl
             Exit Sub
         End If
 
+        SendRequest()
+    End Sub
+
+    ''' <summary>
+    ''' The call itself, behind the licence checks of Send.
+    ''' </summary>
+    Private Sub SendRequest()
         m_SendErrorMessage = ""
         m_SendError = False
 

@@ -108,7 +108,7 @@ Partial Public Class InteropUserControl
                             New XAttribute("ID", "EROG"),
                             New XElement("caption", "Prestazioni Erogate:"),
                             From m_Prestazione In prestazioni
-                            Select New XElement("item", m_Prestazione.Descrizione)
+                            Select New XElement("item", m_Prestazione.Desc)
                         )
                     ),
                     From x In prestazioni
@@ -120,13 +120,13 @@ Partial Public Class InteropUserControl
                             New XAttribute("moodCode", "EVN"),
                             New XElement("id",
                                 New XAttribute("root", "2.16.840.1.113883.6.96"),
-                                New XAttribute("extension", x.Nota)
+                                New XAttribute("extension", x.CodNota)
                             ),
                             New XElement("code",
                                 New XAttribute("code", x.Codice),
                                 New XAttribute("codeSystem", "2.16.840.1.113883.2.9.1.20"),
                                 New XAttribute("codeSystemName", "Branche SAC"),
-                                New XAttribute("displayName", x.Branca)
+                                New XAttribute("displayName", x.CodBrancaPrest)
                             ),
                             New XElement("statusCode",
                                 New XAttribute("code", "COMPLETED")

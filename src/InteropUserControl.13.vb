@@ -39,7 +39,7 @@ Partial Public Class InteropUserControl
 
         If m_appCompany = "" Or m_appName = "" Or m_appVer = "" Or m_appOptions = "" Then Return True
 
-        tmpKey = m_appCompany & m_appName & m_appVer & m_appOptions & CStr(Day(m_appDataScadenza)) & "/" & CStr(Month(m_appDataScadenza)) & "/" & CStr(Year(m_appDataScadenza))
+        tmpKey = m_appCompany & m_appName & m_appVer & m_appOptions & CStr(DateAndTime.Day(m_appDataScadenza)) & "/" & CStr(Month(m_appDataScadenza)) & "/" & CStr(Year(m_appDataScadenza))
 
 
         If Not (xStr(m_appName.ToCharArray()) = "3>=1:+") Then

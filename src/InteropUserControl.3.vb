@@ -8,7 +8,39 @@ Partial Public Class InteropUserControl
     ''' groups 1, 2 and 6 write into the Richiesta object. Every other group stores the value in a
     ''' private field of this control.
     ''' </summary>
-    Public WriteOnly Property InputField(FieldName As String) As String
+    Public Property InputField(FieldName As String) As String
+        Get
+            'Proprieta' di lettura (get)
+            'verifico se è un servizio TS o TSFSE o Notificatore INR
+            If Not GruppoWS = 1 And Not GruppoWS = 2 And Not GruppoWS = 6 Then
+                Select Case UCase(FieldName)
+                    Case "JSONTEXT"
+                        Return m_JsonText
+                    Case "CERTFILEPATH"
+                        Return m_CertFilePath
+                    Case "CERTPASSWORD"
+                        Return m_CertPassword
+                    Case "CFASSISTITO"
+                        Return m_cfAssistito
+                    Case "NRE"
+                        Return m_nre
+                    Case Else
+                        ' This branch also runs for groups 0, 4 and 5, not only SAR. The
+                        ' message appears whatever the group, and the caller still gets "".
+                        MsgBox("Proprietà " & FieldName & " in lettura non gestita su servizio SAR")
+                        Return ""
+                End Select
+            Else
+                ' Any failure returns "". This covers a member name that Richiesta does not
+                ' have, Richiesta being Nothing, or a value that cannot convert to String. A
+                ' bad FieldName is therefore indistinguishable from an empty field.
+                Try
+                    Return CallByName(Richiesta, FieldName, CallType.Get)
+                Catch ex As Exception
+                    Return ""
+                End Try
+            End If
+        End Get
         Set(value As String)
             ' Field names in this branch are matched case-insensitively through UCase, so "labCf"
             ' and "LABCF" reach the same field.

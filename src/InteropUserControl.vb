@@ -284,9 +284,9 @@ Partial Public Class InteropUserControl
     ' Now to expose this control's /click/ event, define a new event with the same
     ' signature as the default (as in the designer for this control, you'll see
     ' in the Method dropdown that Click is the default event.)
-    Public Shadows Event Click()
-    Public Event DblClick()
-    Public Event WSError()
+    Public Shadows Event Click As ClickEventHandler
+    Public Event DblClick As DblClickEventHandler
+    Public Event WSError As WSErrorEventHandler
 
     ''' <summary>
     ''' Forwards the Windows Forms Click as the parameterless Click event, the form that COM hosts

@@ -54,3 +54,32 @@ Public Module TestEnv
         Return texts
     End Function
 End Module
+
+''' <summary>
+''' The control as a licensed host sets it up, and the private parts the tests reach by
+''' reflection: SendRequest (Send behind its licence checks) and the fields it fills.
+''' </summary>
+Public Module Host
+    Public Function NewControl(serviceName As String) As ZennoVo.InteropUserControl
+        Dim ctl As New ZennoVo.InteropUserControl
+        ctl.appName = "ZennoVo Test"
+        ctl.appCompany = "Laboratorio Test"
+        ctl.appVer = "1.0"
+        ctl.appNonce = "nonce-test"
+        ctl.appOptions = "SAR 730"
+        ctl.appDataScadenza = Date.Today.AddYears(1)
+        ctl.appEnabledKey = "nessuna-chiave"
+        ctl.CertificateEnabled = True
+        ctl.ServiceName = serviceName
+        Return ctl
+    End Function
+
+    Public Function SendRequest(ctl As ZennoVo.InteropUserControl) As List(Of String)
+        Dim m = GetType(ZennoVo.InteropUserControl).GetMethod("SendRequest", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return WithMsgBoxes(Sub() m.Invoke(ctl, Nothing))
+    End Function
+
+    Public Function Field(ctl As ZennoVo.InteropUserControl, name As String) As Object
+        Return GetType(ZennoVo.InteropUserControl).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ctl)
+    End Function
+End Module

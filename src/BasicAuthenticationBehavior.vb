@@ -1,0 +1,60 @@
+Imports System.ServiceModel
+Imports System.ServiceModel.Channels
+Imports System.ServiceModel.Description
+Imports System.ServiceModel.Dispatcher
+
+''' <summary>
+''' Puts HTTP Basic credentials on each call (none when the username is empty) and keeps the last
+''' SOAP request and reply exchanged, for XmlRequest and XmlResponse.
+''' </summary>
+Public Class BasicAuthenticationBehavior
+    Implements IEndpointBehavior, IClientMessageInspector
+    Private ReadOnly _username As String
+    Private ReadOnly _password As String
+    Public Property LastRequestXML As String
+    Public Property LastResponseXML As String
+
+    Public Sub New(username As String, password As String)
+        _username = username
+        _password = password
+    End Sub
+
+    Public Overridable Function BeforeSendRequest(ByRef request As Message, channel As IClientChannel) As Object Implements IClientMessageInspector.BeforeSendRequest
+        If _username <> "" Then
+            Dim prop As HttpRequestMessageProperty = Nothing
+            If request.Properties.ContainsKey(HttpRequestMessageProperty.Name) Then
+                prop = TryCast(request.Properties(HttpRequestMessageProperty.Name), HttpRequestMessageProperty)
+            End If
+            If prop Is Nothing Then
+                prop = New HttpRequestMessageProperty()
+                request.Properties(HttpRequestMessageProperty.Name) = prop
+            End If
+            prop.Headers("Authorization") = "Basic " & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(_username & ":" & _password))
+        End If
+        ' The message can be read once: a buffered copy is kept for the text, another goes on.
+        Dim buffer As MessageBuffer = request.CreateBufferedCopy(Integer.MaxValue)
+        request = buffer.CreateMessage()
+        LastRequestXML = buffer.CreateMessage().ToString()
+        LastResponseXML = Nothing
+        Return Nothing
+    End Function
+
+    Public Sub AfterReceiveReply(ByRef reply As Message, correlationState As Object) Implements IClientMessageInspector.AfterReceiveReply
+        Dim buffer As MessageBuffer = reply.CreateBufferedCopy(Integer.MaxValue)
+        reply = buffer.CreateMessage()
+        LastResponseXML = buffer.CreateMessage().ToString()
+    End Sub
+
+    Public Sub ApplyClientBehavior(endpoint As ServiceEndpoint, clientRuntime As ClientRuntime) Implements IEndpointBehavior.ApplyClientBehavior
+        clientRuntime.MessageInspectors.Add(Me)
+    End Sub
+
+    Public Sub AddBindingParameters(endpoint As ServiceEndpoint, bindingParameters As BindingParameterCollection) Implements IEndpointBehavior.AddBindingParameters
+    End Sub
+
+    Public Sub ApplyDispatchBehavior(endpoint As ServiceEndpoint, endpointDispatcher As EndpointDispatcher) Implements IEndpointBehavior.ApplyDispatchBehavior
+    End Sub
+
+    Public Sub Validate(endpoint As ServiceEndpoint) Implements IEndpointBehavior.Validate
+    End Sub
+End Class

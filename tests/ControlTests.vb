@@ -1,0 +1,53 @@
+''' <summary>
+''' The licence (J30) and the routing rules every job rests on.
+''' </summary>
+Public Class ControlTests
+    <Fact>
+    Public Sub SendRefusesWithoutValidKeyOrAfterExpiry()
+        Dim ctl = NewControl("DEMRICIDSESSION")
+        ctl.Endpoint = "https://127.0.0.1:1/nessuno"
+        Dim texts = WithMsgBoxes(Sub() ctl.Send())
+        Assert.Equal({"Licenza d'uso non abilitata!"}, texts)
+        Assert.Null(ctl.XmlRequest)
+        Assert.False(ctl.SendError)
+        ctl.appDataScadenza = Date.Today.AddDays(-1)
+        texts = WithMsgBoxes(Sub() ctl.Send())
+        Assert.Single(texts)
+        Assert.Null(ctl.XmlRequest)
+    End Sub
+
+    <Fact>
+    Public Sub GroupWithoutItsOptionIsRefused()
+        Dim ctl = NewControl("DEMRICIDSESSION")
+        ctl.appOptions = "730"
+        ctl.Endpoint = "https://127.0.0.1:1/nessuno"
+        Assert.Equal({"Servizio non abilitato su Licenza d'uso!"}, SendRequest(ctl))
+        Assert.Null(ctl.XmlRequest)
+        ctl.ServiceName = "RICEVUTA730TXT"
+        ctl.appOptions = "SAR"
+        Assert.Equal({"Servizio non abilitato su Licenza d'uso!"}, SendRequest(ctl))
+    End Sub
+
+    <Fact>
+    Public Sub ServiceNamePicksGroupAndWhereFieldsAreKept()
+        Dim ctl = NewControl("demVisualizzaErogato")
+        Assert.IsType(Of ZennoVo.VisualizzaErogato.VisualizzaErogatoRichiesta)(Field(ctl, "Richiesta"))
+        Assert.IsType(Of ZennoVo.VisualizzaErogato.VisualizzaErogatoRicevuta)(Field(ctl, "Ricevuta"))
+        ctl.InputField("nre") = "1600A4000000001"
+        Assert.Equal("1600A4000000001", Field(ctl, "Richiesta").nre)
+        Assert.Equal("1600A4000000001", ctl.InputField("nre"))
+
+        ' An unknown name keeps the group but drops the request.
+        ctl.ServiceName = "SCONOSCIUTO"
+        Assert.Equal(1, Field(ctl, "GruppoWS"))
+        Assert.Null(Field(ctl, "Richiesta"))
+        Assert.Equal("", ctl.InputField("nre"))
+
+        ' Group 3 keeps its fields on the control, where Send reads them.
+        ctl.ServiceName = "GETPRESCRIZIONEIDENTIFICATA"
+        ctl.InputField("nre") = "1600A4000000002"
+        Assert.Equal("1600A4000000002", Field(ctl, "m_nre"))
+        Assert.Equal("1600A4000000002", ctl.InputField("NRE"))
+        Assert.IsType(Of ZennoVo.SR_SAR_Puglia.getPrescrizioneIdentificataRequestBody)(Field(ctl, "bodyRequest"))
+    End Sub
+End Class
