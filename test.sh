@@ -23,16 +23,29 @@ mk server "/CN=127.0.0.1" 2 "subjectAltName=IP:127.0.0.1" || exit 1
 mk client "/CN=TestClient/O=TestOrg" 400 || exit 1
 mk expiring "/CN=ExpiringSoon/O=TestOrg" 10 || exit 1
 for c in client expiring; do certmgr -add -c -p secret My $c.p12 >/dev/null || exit 1; done
+# The stand-ins' certificate is trusted as the host's machine trusts the real services' ones
+# (Mono's TLS reads the user's trusted certificates by subject hash).
+mkdir -p "$XDG_CONFIG_HOME/.mono/new-certs/Trust"
+cp server.crt "$XDG_CONFIG_HOME/.mono/new-certs/Trust/$(openssl x509 -hash -noout -in server.crt).0"
 cd "$top"
-dotnet build tests/ZennoVo.Tests.vbproj -v q -nologo >"$work/build.txt" 2>&1 || { cat "$work/build.txt"; exit 1; }
+for p in stubs/ZennoVo.Stubs.vbproj tests/ZennoVo.Tests.vbproj; do
+  dotnet build $p -v q -nologo >"$work/build.txt" 2>&1 || { cat "$work/build.txt"; exit 1; }
+done
+# The stand-in server (stubs/): HTTPS, HTTPS with a client certificate, plain HTTP.
+base=$((20000 + RANDOM % 20000))
+export STUB_HTTPS=https://127.0.0.1:$base STUB_CLIENTCERT=https://127.0.0.1:$((base + 1)) STUB_HTTP=http://127.0.0.1:$((base + 2))
+export STUB_USER=utente STUB_PASSWORD=segreta
+mono stubs/bin/Debug/net48/ZennoVo.Stubs.exe "$ZENNOVO_CERTS" $base $((base + 1)) $((base + 2)) $STUB_USER $STUB_PASSWORD >"$work/stub.log" 2>&1 & spid=$!
+for i in $(seq 60); do grep -q ready "$work/stub.log" && break; sleep 0.5; done
+grep -q ready "$work/stub.log" || { cat "$work/stub.log"; kill $spid; exit 1; }
 display=:$((90 + RANDOM % 9))
 Xvfb $display -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 & xpid=$!
 export DISPLAY=$display
 sleep 1
-dotnet test tests/ZennoVo.Tests.vbproj --no-build -nologo 2>&1 | tee "$work/out.txt"
-kill $xpid 2>/dev/null; wait $xpid 2>/dev/null
+dotnet test tests/ZennoVo.Tests.vbproj --no-build -nologo "$@" 2>&1 | tee "$work/out.txt"
+kill $xpid $spid 2>/dev/null; wait $xpid $spid 2>/dev/null
 line=$(grep -E "(Passed|Failed)!" "$work/out.txt" | tail -1 | sed -E 's/.*Failed: *([0-9]+), Passed: *([0-9]+), Skipped: *([0-9]+).*/\2 passed, \1 failed, \3 skipped/')
-rm -rf "$work"
+[ -n "${KEEP:-}" ] && echo "kept $work" || rm -rf "$work"
 [ -n "$line" ] || { echo "0 passed, 1 failed"; exit 1; }
 echo "$line"
 case "$line" in *" 0 failed"*) exit 0 ;; *) exit 1 ;; esac

@@ -1540,7 +1540,7 @@ Partial Public Class InteropUserControl
 
                 If Not (m_SendError) Then
 
-                    TestFaultResponse(SecurityInterceptor.LastResponseXML)
+                    TestFaultResponse(BasAuth.LastResponseXML)
 
                     If Not (m_FaultResponse) Then
 
@@ -1548,11 +1548,12 @@ Partial Public Class InteropUserControl
                         Dim ReceiveXML As XmlDocument
 
                         ReceiveXML = New XmlDocument
-                        ReceiveXML.LoadXml(SecurityInterceptor.LastResponseXML)
+                        ReceiveXML.LoadXml(BasAuth.LastResponseXML)
 
                         bodyXml = ReceiveXML.GetElementsByTagName("SANITA:fileCSV")(0)
 
                         Dim x As Byte() = Convert.FromBase64String(bodyXml.InnerXml)
+                        m_annoMese = Richiesta.annoMese
                         Dim ReturnCode As Integer =
                         Array2File(x, "Report" + m_annoMese + ".zip")
 

@@ -112,6 +112,62 @@ Partial Public Class InteropUserControl
             Return v
         End Get
         Set(value As String)
+            Select Case GruppoWS
+                Case 3
+                    Select Case UCase(FieldName)
+                        Case "ID"
+                            m_ElencoPrestazioni(ArrayIndex).ID = value
+                        Case "CODPRODPREST"
+                            m_ElencoPrestazioni(ArrayIndex).codice = value
+                        Case "CODPRODPRESTNAZ"
+                            m_ElencoPrestazioni(ArrayIndex).CodNaz = value
+                        Case "CODCATALOGOPRESCR"
+                            m_ElencoPrestazioni(ArrayIndex).CodReg = value
+                        Case "CODCATALOGOEROG"
+                            m_ElencoPrestazioni(ArrayIndex).CodCatErog = value
+                        Case "DESCRPRODPREST"
+                            m_ElencoPrestazioni(ArrayIndex).Desc = value
+                        Case "QUANTITA"
+                            m_ElencoPrestazioni(ArrayIndex).Qta = value
+                        Case "PREZZO"
+                            m_ElencoPrestazioni(ArrayIndex).Ticket = value
+                        Case "PREZZORIMBORSO"
+                            m_ElencoPrestazioni(ArrayIndex).Rimborso = value
+                        Case "CODNOTA"
+                            m_ElencoPrestazioni(ArrayIndex).CodNota = value
+                        Case "DESCRTESTOLIBERONOTE"
+                            m_ElencoPrestazioni(ArrayIndex).TestoNota = value
+                        Case "CODDIAGNOSI"
+                            m_ElencoPrestazioni(ArrayIndex).CodDiagnosi = value
+                        Case "DESCRIZIONEDIAGNOSI"
+                            m_ElencoPrestazioni(ArrayIndex).TestoDiagnosi = value
+                        Case "TIPOACCESSO"
+                            m_ElencoPrestazioni(ArrayIndex).TipoAccesso = value
+                        Case "FLAGEROG"
+                            m_ElencoPrestazioni(ArrayIndex).flagErog = value
+                        Case "STATOPRESC"
+                            m_ElencoPrestazioni(ArrayIndex).statoPresc = value
+                        Case "QUANTITAEROGATA"
+                            m_ElencoPrestazioni(ArrayIndex).quantitaErogata = value
+                        Case "DATAFINEEROG"
+                            m_ElencoPrestazioni(ArrayIndex).dataFineErog = value
+                        Case "GARANZIATEMPIMAX"
+                            m_ElencoPrestazioni(ArrayIndex).garanziaTempiMax = value
+                        Case "CODBRANCAPREST"
+                            m_ElencoPrestazioni(ArrayIndex).CodBrancaPrest = value
+                        Case Else
+                            MsgBox("Nome campo: " & FieldName & " non gestito")
+                    End Select
+                ' Any other group writes a property by name, late bound, on an element of
+                ' FieldArray, the entries that InputField created.
+                Case Else
+                    Try
+                        CallByName(FieldArray(ArrayIndex), FieldName, CallType.Let, value)
+                    Catch ex As Exception
+                        MsgBox("Errore in scrittura campo Array: " & FieldName &
+                               "(" & ArrayIndex & ")")
+                    End Try
+            End Select
         End Set
     End Property
 
