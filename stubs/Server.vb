@@ -22,6 +22,7 @@ Public Class Server
         Password = args(5)
         Data = XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.xml"))
         SistemaTS.Register()
+        Sistema730.Register()
         Listen(CInt(args(1)), cert, False)
         Listen(CInt(args(2)), cert, True)
         Listen(CInt(args(3)), Nothing, False)

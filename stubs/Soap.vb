@@ -37,6 +37,15 @@ Public Module Soap
         Return Reply(content)
     End Function
 
+    ''' <summary>The reply of an MTOM call: Mono's client wants it as multipart/related.</summary>
+    Public Function MtomReply(request As XElement, content As XElement) As Response
+        Dim r = ReplyTo(request, content)
+        Dim part = "--mimepart" & vbCrLf & "Content-ID: <root>" & vbCrLf &
+                   "Content-Type: application/xop+xml; charset=utf-8; type=""text/xml""" & vbCrLf & vbCrLf &
+                   Encoding.UTF8.GetString(r.Body) & vbCrLf & "--mimepart--" & vbCrLf
+        Return Response.Text(200, "multipart/related; type=""application/xop+xml""; start=""<root>""; start-info=""text/xml""; boundary=""mimepart""", part)
+    End Function
+
     Public Function Fault(code As String, text As String) As Response
         Dim f = New XElement(Env + "Fault", New XElement("faultcode", "s:" & code), New XElement("faultstring", text))
         Dim r = Reply(f)
