@@ -12,7 +12,8 @@ Friend Module ComRegistration
             key.CreateSubKey("Control").Close()
             ' OLEMISC_RECOMPOSEONRESIZE, CANTLINKINSIDE, INSIDEOUT, ACTIVATEWHENVISIBLE, SETCLIENTSITEFIRST
             key.CreateSubKey("MiscStatus").SetValue("", "131457")
-            key.CreateSubKey("TypeLib").SetValue("", Marshal.GetTypeLibGuidForAssembly(t.Assembly).ToString("B"))
+            Dim typeLib = CType(t.Assembly.GetCustomAttributes(GetType(GuidAttribute), False)(0), GuidAttribute)
+            key.CreateSubKey("TypeLib").SetValue("", "{" & typeLib.Value & "}")
             Dim version As Version = t.Assembly.GetName().Version
             key.CreateSubKey("Version").SetValue("", version.Major & "." & version.Minor)
             key.CreateSubKey("ToolboxBitmap32").SetValue("", t.Assembly.Location & ", 101")

@@ -119,6 +119,7 @@ Partial Public Class InteropUserControl
                     m_SendErrorMessage = "Success"
                 Else
                     m_SendError = True
+                    m_SendErrorMessage = Ricevuta.ErrorMessage
                 End If
 
             End If

@@ -475,6 +475,7 @@ Partial Public Class InteropUserControl
             If m_CertCN <> "" Then
                 Dim objCert As X509Certificate2 = New X509Certificate2()
                 objCert = SoapSecurityHeader.FindCertificateBySubject(m_CertCN)
+                If objCert Is Nothing Then Exit Property
                 ' The text is cut to its first 10 characters, so the date part must be exactly
                 ' that long in the current culture's short date format (for example "31/12/2025");
                 ' the time part is dropped.

@@ -332,9 +332,10 @@ Array2File_Err:
                 ' children and the search stops there.
                 If node.Name = nodeName Then
                     nlElencoIncarichi = node
-                    Exit Function
+                    Return node
                 End If
-                RecurseNodeElencoIncarichi(elem, nodeName)
+                retNode = RecurseNodeElencoIncarichi(elem, nodeName)
+                If retNode IsNot Nothing Then Return retNode
             Next
         End If
         Return retNode
@@ -348,9 +349,10 @@ Array2File_Err:
             For Each elem In node
                 If node.Name = nodeName Then
                     nlIncarico = node
-                    Exit Function
+                    Return node.ChildNodes
                 End If
-                RecurseNodeIncarico(elem, nodeName)
+                retNodeList = RecurseNodeIncarico(elem, nodeName)
+                If retNodeList IsNot Nothing Then Return retNodeList
             Next
         End If
         Return retNodeList
@@ -362,28 +364,28 @@ Array2File_Err:
     Public Shared Function SendPostMessage(ByVal message As String) As Boolean
         Dim ret As Boolean
 
-        Dim req As HttpWebRequest = WebRequest.Create("https://elk-test.health-region.example")
+        Dim req As HttpWebRequest = WebRequest.Create(My.Settings.LogServerUrl)
         req.ContentType = "application/json"
         req.Method = "POST"
 
         ' The client certificate is attached to the request so the server can require mutual TLS.
-        Dim Cert1 As X509Certificate2 = New X509Certificate2("D:\vs2013\ZennoVo\TestWSClient\testclient.p12",
-                                                             "<certificate-password>")
+        Dim Cert1 As X509Certificate2 = New X509Certificate2(My.Settings.LogCertPath,
+                                                             My.Settings.LogCertPassword)
         req.ClientCertificates.Add(Cert1)
 
+        Try
         Using streamWriter = New StreamWriter(req.GetRequestStream())
             streamWriter.Write(message)
             streamWriter.Close()
 
         End Using
-        Try
             Dim httpResponse As HttpWebResponse = req.GetResponse()
             Using streamReader = New StreamReader(httpResponse.GetResponseStream())
                 Dim result = streamReader.ReadToEnd()
                 ret = True
             End Using
         Catch ex As Exception
-            Dim httpResponse As HttpWebResponse = req.GetResponse()
+            ret = False
         End Try
 
         Return ret

@@ -23,6 +23,8 @@ Public Class Server
         Data = XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.xml"))
         SistemaTS.Register()
         Sistema730.Register()
+        InrLab.Register()
+        LogServer.Register()
         Listen(CInt(args(1)), cert, False)
         Listen(CInt(args(2)), cert, True)
         Listen(CInt(args(3)), Nothing, False)

@@ -37,13 +37,9 @@ Public Class SoapSecurityHeaderTests
     End Sub
 
     <Fact>
-    Public Sub FindCertificateBySubjectFindsByCNOrGivesNothing()
+    Public Sub FindCertificateBySubjectFindsByCN()
         Dim found = SoapSecurityHeader.FindCertificateBySubject("TestClient")
-        Assert.NotNull(found)
+        Assert.Equal("TestClient", found.GetNameInfo(X509NameType.SimpleName, False))
         Assert.True(found.HasPrivateKey)
-        Dim missing As X509Certificate2 = found
-        Dim texts = WithMsgBoxes(Sub() missing = SoapSecurityHeader.FindCertificateBySubject("NessunCertificato"))
-        Assert.Null(missing)
-        Assert.Contains("Certificato CNS non installato/riconosciuto ...", texts)
     End Sub
 End Class

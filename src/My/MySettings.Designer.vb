@@ -43,5 +43,41 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://elk-test.health-region.example")>  _
+        Public Property LogServerUrl() As String
+            Get
+                Return CType(Me("LogServerUrl"),String)
+            End Get
+            Set
+                Me("LogServerUrl") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("D:\vs2013\ZennoVo\TestWSClient\testclient.p12")>  _
+        Public Property LogCertPath() As String
+            Get
+                Return CType(Me("LogCertPath"),String)
+            End Get
+            Set
+                Me("LogCertPath") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<certificate-password>")>  _
+        Public Property LogCertPassword() As String
+            Get
+                Return CType(Me("LogCertPassword"),String)
+            End Get
+            Set
+                Me("LogCertPassword") = value
+            End Set
+        End Property
     End Class
 End Namespace
