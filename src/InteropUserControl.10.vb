@@ -110,6 +110,14 @@ Partial Public Class InteropUserControl
                     Dim mimeHead As String = "MIME-Version: 1.0" & vbCrLf & _
                     "Content-Type: multipart/mixed; boundary=" + m_uniqueID & vbCrLf & vbCrLf
 
+                    ' The lab report CDA that FSE_MakeCDA built travels first, as the result XML
+                    ' does in the InvioCovid branch.
+                    mimeHead = mimeHead & "--" & m_uniqueID + vbCrLf
+                    mimeHead = mimeHead & "Content-Disposition: attachment; filename=""" + m_uniqueID & ".xml""" & vbCrLf
+                    mimeHead = mimeHead & "Content-Type: application/xml; name=""" + m_uniqueID & ".xml""" & vbCrLf
+                    mimeHead = mimeHead & "Content-Transfer-Encoding: base64" & vbCrLf & vbCrLf
+                    mimeHead = mimeHead & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(m_xmlText), Base64FormattingOptions.InsertLineBreaks) + vbCrLf & vbCrLf
+
                     ' In Visual Basic, Nothing also compares equal to "", so an unset path skips
                     ' the attachment.
                     If Not (m_pdfFilePath = "") Then

@@ -25,6 +25,8 @@ Public Class Server
         Sistema730.Register()
         InrLab.Register()
         LogServer.Register()
+        Sole.Register()
+        Lombardia.Register()
         Listen(CInt(args(1)), cert, False)
         Listen(CInt(args(2)), cert, True)
         Listen(CInt(args(3)), Nothing, False)
