@@ -23,6 +23,7 @@ mk server "/CN=127.0.0.1" 2 "subjectAltName=IP:127.0.0.1" || exit 1
 mk client "/CN=TestClient/O=TestOrg" 400 || exit 1
 mk expiring "/CN=ExpiringSoon/O=TestOrg" 10 || exit 1
 for c in client expiring; do certmgr -add -c -p secret My $c.p12 >/dev/null || exit 1; done
+mk nokey "/CN=SenzaChiave/O=TestOrg" 400 && certmgr -add -c My nokey.crt >/dev/null || exit 1
 # The stand-ins' certificate is trusted as the host's machine trusts the real services' ones
 # (Mono's TLS reads the user's trusted certificates by subject hash).
 mkdir -p "$XDG_CONFIG_HOME/.mono/new-certs/Trust"

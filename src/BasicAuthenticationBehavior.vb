@@ -34,7 +34,7 @@ Public Class BasicAuthenticationBehavior
         ' The message can be read once: a buffered copy is kept for the text, another goes on.
         Dim buffer As MessageBuffer = request.CreateBufferedCopy(Integer.MaxValue)
         request = buffer.CreateMessage()
-        LastRequestXML = buffer.CreateMessage().ToString()
+        LastRequestXML = Testo(buffer)
         LastResponseXML = Nothing
         Return Nothing
     End Function
@@ -42,8 +42,18 @@ Public Class BasicAuthenticationBehavior
     Public Sub AfterReceiveReply(ByRef reply As Message, correlationState As Object) Implements IClientMessageInspector.AfterReceiveReply
         Dim buffer As MessageBuffer = reply.CreateBufferedCopy(Integer.MaxValue)
         reply = buffer.CreateMessage()
-        LastResponseXML = buffer.CreateMessage().ToString()
+        LastResponseXML = Testo(buffer)
     End Sub
+
+    ''' <summary>The message as the transport's text writer puts it on the wire.</summary>
+    Private Shared Function Testo(buffer As MessageBuffer) As String
+        Using ms As New IO.MemoryStream
+            Using w = System.Xml.XmlDictionaryWriter.CreateTextWriter(ms, System.Text.Encoding.UTF8, False)
+                buffer.CreateMessage().WriteMessage(w)
+            End Using
+            Return System.Text.Encoding.UTF8.GetString(ms.ToArray())
+        End Using
+    End Function
 
     Public Sub ApplyClientBehavior(endpoint As ServiceEndpoint, clientRuntime As ClientRuntime) Implements IEndpointBehavior.ApplyClientBehavior
         clientRuntime.MessageInspectors.Add(Me)

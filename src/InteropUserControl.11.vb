@@ -698,6 +698,7 @@ Partial Public Class InteropUserControl
                 frmShow.LblMessage.Text = "Invio richiesta Web Service: " + m_ServiceName
 
                 '> Invio Richiesta servizio
+                frmShow.Show()
                 Try
                     Ricevuta = servicePuglia.getPrescrizioneIdentificata(Richiesta)
 
@@ -706,6 +707,7 @@ Partial Public Class InteropUserControl
                     m_SendErrorMessage = "Errore su invio richiesta : " + ex.ToString + vbLf
 
                 End Try
+                frmShow.Hide()
 
                 TestFaultResponse(SecurityInterceptor.LastResponseXML)
 
@@ -729,7 +731,7 @@ Partial Public Class InteropUserControl
                             ' Leggo il contenuto del body
                             XmlBody.LoadXml(Testata.OuterXml)
                             Try
-                                m_AssNome = XmlBody.SelectSingleNode(xmlPath("assistito/cognome")).InnerText
+                                m_AssNome = XmlBody.SelectSingleNode(xmlPath("assistito/nome")).InnerText
                                 m_AssCognome = XmlBody.SelectSingleNode(xmlPath("assistito/cognome")).InnerText
                                 m_AssIndirizzo = XmlBody.SelectSingleNode(xmlPath("assistito/indirizzo")).InnerText
                             Catch ex As Exception

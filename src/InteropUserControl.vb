@@ -429,7 +429,7 @@ Partial Public Class InteropUserControl
                 If AttrName = "" Then
                     Return m_XmlCDA.SelectSingleNode(xmlPath(xPath)).InnerText
                 Else
-                    Return m_XmlCDA.SelectSingleNode(xmlPath(xPath)).Attributes.Item(AttrName).Value
+                    Return m_XmlCDA.SelectSingleNode(xmlPath(xPath)).Attributes(AttrName).Value
                 End If
             Else
                 Return ""

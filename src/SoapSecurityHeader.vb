@@ -91,7 +91,7 @@ Public Class SoapSecurityHeader
     ''' </summary>
     Protected Overrides Sub OnWriteStartHeader(ByVal writer As XmlDictionaryWriter, ByVal messageVersion As System.ServiceModel.Channels.MessageVersion)
         writer.WriteStartElement("wsse", "Security", NAMESPACEURI_WSSECURITY_WSSE)
-        writer.WriteAttributeString("s:mustUnderstand", "1")
+        writer.WriteAttributeString("s", "mustUnderstand", NAMESPACEURI_SOAPENV, "1")
         writer.WriteXmlnsAttribute("wsu", NAMESPACEURI_WSSECURITY_WSU)
     End Sub
     ''' <summary>
@@ -294,7 +294,7 @@ Public Class SoapSecurityHeader
             writer.WriteAttributeString("EncodingType", "http://docs.oasis-open.org/wss/2004/01/oasis-200401-wss-soap-message-security-1.0#Base64Binary")
             writer.WriteAttributeString("ValueType", "http://docs.oasis-open.org/wss/2004/01/oasis-200401-wss-x509-token-profile-1.0#X509v3")
             ' "cert" is the target of the "#cert" reference inside KeyInfo.
-            writer.WriteAttributeString("wsu:Id", "cert")
+            writer.WriteAttributeString("wsu", "Id", NAMESPACEURI_WSSECURITY_WSU, "cert")
             ' Base64 of the DER certificate only, with no private key.
             writer.WriteValue(encoded)
             writer.WriteEndElement()

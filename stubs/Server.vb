@@ -27,6 +27,7 @@ Public Class Server
         LogServer.Register()
         Sole.Register()
         Lombardia.Register()
+        SarPuglia.Register()
         Listen(CInt(args(1)), cert, False)
         Listen(CInt(args(2)), cert, True)
         Listen(CInt(args(3)), Nothing, False)
