@@ -244,14 +244,9 @@ Partial Public Class InteropUserControl
     ''' The swab result (C2) that travels beside the PDF.
     ''' </summary>
     Private Function cov19T_xmlEsito() As XElement
+        ' The patient is written as in the serology result.
         Return <esitoTampone>
-                   <assistito>
-                       <codiceFiscale><%= m_cfAssistito %></codiceFiscale>
-                       <cognome><%= m_AssCognome %></cognome>
-                       <nome><%= m_AssNome %></nome>
-                       <sesso><%= m_AssGenere %></sesso>
-                       <dataNascita><%= m_AssDataNascita %></dataNascita>
-                   </assistito>
+                   <%= cov19_xmlEsito().Element("assistito") %>
                    <laboratorio>
                        <id><%= m_labId %></id>
                        <descrizione><%= m_descLab %></descrizione>
