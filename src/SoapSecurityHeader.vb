@@ -86,8 +86,8 @@ Public Class SoapSecurityHeader
     End Property
     ''' <summary>
     ''' Writes the element as wsse:Security in the secext namespace and declares wsu here so child
-    ''' wsu:Id attributes resolve. s:mustUnderstand depends on the enclosing envelope binding the s
-    ''' prefix.
+    ''' wsu:Id attributes resolve. s:mustUnderstand is written in the SOAP envelope's namespace,
+    ''' under the s prefix the envelope binds.
     ''' </summary>
     Protected Overrides Sub OnWriteStartHeader(ByVal writer As XmlDictionaryWriter, ByVal messageVersion As System.ServiceModel.Channels.MessageVersion)
         writer.WriteStartElement("wsse", "Security", NAMESPACEURI_WSSECURITY_WSSE)
