@@ -134,10 +134,8 @@ Partial Public Class InteropUserControl
             End If
 
             Dim NewCertificate As X509Certificate2
-            NewCertificate = New X509Certificate2(m_CertFilePath, m_CertPassword)
             myBind.Security.Mode = BasicHttpsSecurityMode.Transport
             myBind.Security.Transport.ClientCredentialType = HttpClientCredentialType.Certificate
-            GoldClient.ClientCredentials.ClientCertificate.Certificate = NewCertificate
             BasAuth = New BasicAuthenticationBehavior("", "")
             GoldClient.Endpoint.Behaviors.Add(BasAuth)
 
@@ -150,6 +148,9 @@ Partial Public Class InteropUserControl
             Dim strMessage As String
 
             Try
+                ' A certificate that cannot be opened (wrong password) fails the call like any other error.
+                NewCertificate = New X509Certificate2(m_CertFilePath, m_CertPassword)
+                GoldClient.ClientCredentials.ClientCertificate.Certificate = NewCertificate
                 m_SendErrorMessage = WebUtility.HtmlDecode(GoldClient.sendMessage(IIf(ServiceName.Contains("FSE"), "SATR", "SATAMM"), "LABNET", m_xmlMsg, "?", "?"))
 
 

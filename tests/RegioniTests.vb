@@ -106,6 +106,9 @@ Public Class RegioniTests
     Public Sub WrongCertificatePasswordFails()
         Dim c = Covid("InvioCovid-19_ER", "SIER09", False)
         c.InputField("CERTPASSWORD") = "sbagliata"
-        Assert.Throws(Of Reflection.TargetInvocationException)(Sub() SendRequest(c))
+        SendRequest(c)
+        Assert.True(c.SendError)
+        Assert.Null(c.XmlRequest)
+        Assert.DoesNotContain("080LAB01SIER09", Held())
     End Sub
 End Class
