@@ -4,9 +4,9 @@ Partial Public Class InteropUserControl
 #Region "PROPERTIES"
 
     ''' <summary>
-    ''' Write-only entry point for the host: each call stores one request field by name. Services in
-    ''' groups 1, 2 and 6 write into the Richiesta object. Every other group stores the value in a
-    ''' private field of this control.
+    ''' Entry point for the host: each set stores one request field by name, each get reads one
+    ''' back. Services in groups 1, 2 and 6 keep them in the Richiesta object. Every other group
+    ''' keeps them in private fields of this control.
     ''' </summary>
     Public Property InputField(FieldName As String) As String
         Get

@@ -50,4 +50,20 @@ Public Class ControlTests
         Assert.Equal("1600A4000000002", ctl.InputField("NRE"))
         Assert.IsType(Of ZennoVo.SR_SAR_Puglia.getPrescrizioneIdentificataRequestBody)(Field(ctl, "bodyRequest"))
     End Sub
+
+    <Fact>
+    Public Sub ArrayEntriesMadeByInputFieldAreFilledThroughOutputArray()
+        Dim ctl = NewControl("SETREGISTRAEROGAZIONESPEC")
+        ctl.InputField("ELENCODETTAGLIPRESCRVISUALEROGATO") = "2"
+        ctl.OutputArray("CODPRODPREST", 1) = "90.62.2"
+        ctl.OutputArray("QUANTITA", 1) = "3"
+        Assert.Equal("90.62.2", ctl.OutputArray("CODPRODPREST", 1))
+        Assert.Equal("3", ctl.OutputArray("QUANTITA", 1))
+        Assert.Equal("", ctl.OutputArray("CODPRODPREST", 0))
+        ctl.ServiceName = "DEMINVIOEROGATO"
+        ctl.InputField("ElencoDettagliPrescrInviiErogato") = "1"
+        ctl.OutputArray("codProdPrest", 0) = "90.27.1"
+        Assert.Equal("90.27.1", Field(ctl, "Richiesta").ElencoDettagliPrescrInviiErogato(0).codProdPrest)
+        Assert.Equal({"Errore in scrittura campo Array: assente(0)"}, WithMsgBoxes(Sub() ctl.OutputArray("assente", 0) = "x"))
+    End Sub
 End Class
