@@ -3,14 +3,8 @@
 ''' stubs/Sistema730.vb.
 ''' </summary>
 Public Class Sistema730Tests
-    Private Shared ReadOnly Https As String = Environment.GetEnvironmentVariable("STUB_HTTPS")
-
     Private Shared Function Ctl(service As String, path As String) As ZennoVo.InteropUserControl
-        Dim c = NewControl(service)
-        c.Endpoint = Https & path
-        c.Username = Environment.GetEnvironmentVariable("STUB_USER")
-        c.Password = Environment.GetEnvironmentVariable("STUB_PASSWORD")
-        Return c
+        Return SistemaTSTests.Ctl(service, path)
     End Function
 
     Private Shared Function Value(xml As String, name As String) As String

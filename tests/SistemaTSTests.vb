@@ -4,7 +4,7 @@
 Public Class SistemaTSTests
     Private Shared ReadOnly Https As String = Environment.GetEnvironmentVariable("STUB_HTTPS")
 
-    Private Shared Function Ctl(service As String, path As String, Optional password As String = Nothing) As ZennoVo.InteropUserControl
+    Friend Shared Function Ctl(service As String, path As String, Optional password As String = Nothing) As ZennoVo.InteropUserControl
         Dim c = NewControl(service)
         c.Endpoint = Https & path
         c.Username = Environment.GetEnvironmentVariable("STUB_USER")
