@@ -79,11 +79,11 @@ Public Module SistemaTS
 
     Private Function Dem(req As Request) As Response
         If Not Authorized(req) Then Return Unauthorized()
+        Dim body = BodyOf(req)
         Dim mfa = req.Header("Authorization2F")
         If mfa Is Nothing OrElse Not mfa.StartsWith("Bearer ") OrElse Session(mfa.Substring(7)) Is Nothing Then
-            If Not BodyOf(req).Name.LocalName = "ReportErogatoMensileRichiesta" Then Return Fault("Client", "Sessione 2FA non valida o scaduta")
+            If Not body.Name.LocalName = "ReportErogatoMensileRichiesta" Then Return Fault("Client", "Sessione 2FA non valida o scaduta")
         End If
-        Dim body = BodyOf(req)
         SyncLock Lock
             Select Case body.Name.LocalName
                 Case "VisualizzaErogatoRichiesta" : Return Visualizza(body, FromXml(Of VisualizzaErogato.VisualizzaErogatoRichiesta)(body))
