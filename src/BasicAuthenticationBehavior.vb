@@ -9,28 +9,20 @@ Imports System.ServiceModel.Dispatcher
 ''' </summary>
 Public Class BasicAuthenticationBehavior
     Implements IEndpointBehavior, IClientMessageInspector
-    Private ReadOnly _username As String
-    Private ReadOnly _password As String
+    ''' <summary>Puts the Authorization header on; Nothing when the username is empty.</summary>
+    Private ReadOnly _credentials As HttpHeadersInspector
     Public Property LastRequestXML As String
     Public Property LastResponseXML As String
 
     Public Sub New(username As String, password As String)
-        _username = username
-        _password = password
+        If username <> "" Then
+            _credentials = New HttpHeadersInspector(New Dictionary(Of String, String) From {
+                {"Authorization", "Basic " & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(username & ":" & password))}})
+        End If
     End Sub
 
     Public Overridable Function BeforeSendRequest(ByRef request As Message, channel As IClientChannel) As Object Implements IClientMessageInspector.BeforeSendRequest
-        If _username <> "" Then
-            Dim prop As HttpRequestMessageProperty = Nothing
-            If request.Properties.ContainsKey(HttpRequestMessageProperty.Name) Then
-                prop = TryCast(request.Properties(HttpRequestMessageProperty.Name), HttpRequestMessageProperty)
-            End If
-            If prop Is Nothing Then
-                prop = New HttpRequestMessageProperty()
-                request.Properties(HttpRequestMessageProperty.Name) = prop
-            End If
-            prop.Headers("Authorization") = "Basic " & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(_username & ":" & _password))
-        End If
+        _credentials?.BeforeSendRequest(request, channel)
         ' The message can be read once: a buffered copy is kept for the text, another goes on.
         Dim buffer As MessageBuffer = request.CreateBufferedCopy(Integer.MaxValue)
         request = buffer.CreateMessage()
