@@ -1004,6 +1004,7 @@ Partial Public Class InteropUserControl
                                     End If
 
                                 Else
+                                    m_XmlCDA = New XmlDocument()
                                     m_XmlCDA.LoadXml(RispostaCDA.InnerText)
 
                                     m_nreRic = m_XmlCDA.SelectSingleNode(xmlPath("id")).Attributes("extension").Value

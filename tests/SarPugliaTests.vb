@@ -70,7 +70,8 @@ Public Class SarPugliaTests
         Assert.Equal("EMOCROMO", c.OutputArray("DESCRPRODPREST", 1))
         Assert.True(File.Exists("C:/Labnetw/XML_ResponseGP.xml"))
 
-        Dim d = NewControl("TEST-NESSUNO")
+        ' The same control, as a host reads one prescription after another, now in its CDA form.
+        Dim d = c
         Leggi(d, "160A00000000002", "BNCLRA75B41F205X")
         Assert.Contains("<ClinicalDocument", d.CDAPrescrizione)
         Assert.Equal("Bianchi", d.CDAGetTag("recordTarget/patientRole/patient/name/family", ""))
@@ -128,20 +129,44 @@ Public Class SarPugliaTests
         Assert.Equal("2", Stato("160A00000000005", "NREGNN55D12H501A"))
     End Sub
 
-    <Fact>
-    Public Sub J18_CancelsADispensingByItsIup()
+    ''' <summary>J15 then J16 on a new control; gives the IUP of the dispensing.</summary>
+    Private Shared Function Eroga(nre As String, cf As String, data As String) As String
         Dim c = NewControl("TEST-NESSUNO")
-        Leggi(c, "160A00000000001", "RSSMRA80A01H501U")
-        Dim iup = XDocument.Parse(Registra(c, "20261010")).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value
-        Assert.Equal("3", Stato("160A00000000001", "RSSMRA80A01H501U"))
+        Leggi(c, nre, cf)
+        Return XDocument.Parse(Registra(c, data)).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value
+    End Function
+
+    ''' <summary>J20: the monthly report, as the host finds it extracted.</summary>
+    Private Shared Function Report(annoMese As String) As String
+        Dim r = Ctl("GETREPORTEROGATOMENSILE")
+        r.InputField("ANNOMESE") = annoMese
+        SendRequest(r)
+        Assert.False(r.SendError, r.SendErrorMessage)
+        Dim dir = Path.Combine(CurDir(), "Report_Erogato", annoMese)
+        Dim csv = File.ReadAllText(Path.Combine(dir, "erogato_" & annoMese & ".csv"))
+        Directory.Delete(dir, True)
+        Return csv
+    End Function
+
+    <Fact>
+    Public Sub J18_CancelsADispensingByItsIup_TheNextOneTakesANewIup()
+        Dim primo = Eroga("160A00000000006", "GLLMRC85E15A662P", "20260810")
+        Dim secondo = Eroga("160A00000000007", "FRNSRA90M50L049T", "20260811")
+        Assert.Equal("3", Stato("160A00000000006", "GLLMRC85E15A662P"))
         Dim d = Ctl("SETANNULLAEROGAZIONESPEC")
-        d.InputField("NRE") = iup
+        d.InputField("NRE") = primo
         d.InputField("CODANNULLAMENT") = "01"
         SendRequest(d)
         Assert.False(d.SendError, d.SendErrorMessage & d.XmlResponse)
-        Assert.Equal("1", Stato("160A00000000001", "RSSMRA80A01H501U"))
+        Assert.Equal("1", Stato("160A00000000006", "GLLMRC85E15A662P"))
         SendRequest(d)
         Assert.Equal("Esito richiesta negativo!", d.SendErrorMessage)
+        Dim terzo = Eroga("160A00000000008", "CSTPLA65T10D643K", "20260812")
+        Dim csv = Report("202608")
+        Assert.Contains(secondo & ";160A00000000007;90.62.2;1;20260811", csv)
+        Assert.Contains(terzo & ";160A00000000008;90.27.1;1;20260812", csv)
+        Assert.DoesNotContain("160A00000000006", csv)
+        Assert.Equal("3", Stato("160A00000000007", "FRNSRA90M50L049T"))
     End Sub
 
     <Fact>
@@ -165,13 +190,7 @@ Public Class SarPugliaTests
         Dim iup = XDocument.Parse(Registra(c, "20260915")).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value
         Dim v3 As XNamespace = "urn:hl7-org:v3"
         Assert.Equal("2.16.840.1.113883.2.9.2.160.4.1", XDocument.Parse(c.CDAErogazione).Descendants(v3 + "patientRole").Elements(v3 + "id").Single().@root)
-        Dim r = Ctl("GETREPORTEROGATOMENSILE")
-        r.InputField("ANNOMESE") = "202609"
-        SendRequest(r)
-        Assert.False(r.SendError, r.SendErrorMessage)
-        Dim csv = Path.Combine(CurDir(), "Report_Erogato", "202609", "erogato_202609.csv")
-        Assert.Contains(iup & ";160A00000000004;90.62.2;1;20260915", File.ReadAllText(csv))
-        Directory.Delete(Path.Combine(CurDir(), "Report_Erogato", "202609"), True)
+        Assert.Contains(iup & ";160A00000000004;90.62.2;1;20260915", Report("202609"))
     End Sub
 
     ''' <summary>
