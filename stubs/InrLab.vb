@@ -24,11 +24,11 @@ Public Module InrLab
         Return el?.Value
     End Function
 
-    ''' <summary>The patient of data.xml the PatientID names (by NSS or MPI, with the surname).</summary>
+    ''' <summary>The patient of data.xml the PatientID names (by the NSS or MPI it gives, with the surname).</summary>
     Private Function Paziente(par As XElement) As XElement
         Dim nss = Campo(par, "PatientID", "NSS"), mpi = Campo(par, "PatientID", "MPI"), cognome = Campo(par, "PatientID", "Surname")
         Return Server.Data.Root.Element("inr").Elements("paziente").FirstOrDefault(
-            Function(p) (p.@nss = nss OrElse p.@mpi = mpi) AndAlso String.Equals(p.@cognome, cognome, StringComparison.OrdinalIgnoreCase))
+            Function(p) ((nss <> "" AndAlso p.@nss = nss) OrElse (mpi <> "" AndAlso p.@mpi = mpi)) AndAlso String.Equals(p.@cognome, cognome, StringComparison.OrdinalIgnoreCase))
     End Function
 
     Private Function Lab(req As Request) As Response

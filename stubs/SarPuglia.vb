@@ -23,6 +23,8 @@ Public Module SarPuglia
     Private ReadOnly Stato As New Dictionary(Of String, String)
     ''' <summary>IUP -> (nre, dispensing date yyyyMMdd..., items "codice;quantita")</summary>
     Private ReadOnly Erogazioni As New Dictionary(Of String, Tuple(Of String, String, List(Of String)))
+    ''' <summary>The dispensings registered in the run, cancelled ones included: the number of the last IUP.</summary>
+    Private Registrate As Integer
 
     Public Sub Register()
         Server.Route("/cvp", AddressOf Servizio)
@@ -230,7 +232,8 @@ Public Module SarPuglia
         Dim prescritte = p.Elements("prestazione").Select(Function(i) i.@codice).ToList()
         Dim estranea = codici.FirstOrDefault(Function(c) Not prescritte.Contains(c))
         If estranea IsNot Nothing Then Return Esito("setRegistraErogazioneSpec", "Prestazione " & estranea & " non prescritta")
-        Dim iup = "IUP" & (Erogazioni.Count + 1).ToString("000000")
+        Registrate += 1
+        Dim iup = "IUP" & Registrate.ToString("000000")
         Erogazioni(iup) = Tuple.Create(nre, cda.Element(Hl7 + "effectiveTime")?.@value, codici.Select(Function(c) c & ";" & p.Elements("prestazione").First(Function(i) i.@codice = c).@quantita).ToList())
         Stato(nre) = "3"
         Return Esito("setRegistraErogazioneSpec", Nothing, New XElement(Cvp + "IUP", iup))

@@ -4,8 +4,9 @@ Imports ZennoVo
 ''' Stand-in for the Sistema TS 730 services of group 2: the sending of an expenses file
 ''' (inviaFileMtom, on /730/invio) and its three outcome services, EsitoInvii (/730/esito),
 ''' DettaglioErrori (/730/csv) and RicevutaPdf (/730/pdf). Every call needs the HTTP Basic
-''' credentials the server was started with; the sending needs the pincode of data.xml. A record
-''' of the file is one line "cfCittadino;dataPagamento;importo;tipoSpesa".
+''' credentials the server was started with; the sending and its outcomes need the pincode of
+''' data.xml. The file travels inline or, as MTOM, in a MIME part of its own. A record of the file
+''' is one line "cfCittadino;dataPagamento;importo;tipoSpesa".
 ''' </summary>
 Public Module Sistema730
     Private Class Invio
@@ -31,7 +32,8 @@ Public Module Sistema730
         If Not Authorized(req) Then Return Unauthorized()
         Dim body = BodyOf(req)
         Dim res As New SR_InvioFile730.ricevutaInvio With {.nomeFileAllegato = Node(body, "nomeFileAllegato")?.Value, .dataAccoglienza = Now.ToString("yyyy-MM-dd HH:mm:ss")}
-        Dim documento = Convert.FromBase64String(If(Node(body, "documento")?.Value, ""))
+        Dim include = Node(body, "Include")
+        Dim documento = If(include IsNot Nothing, Attachment(req, include.@href), Convert.FromBase64String(If(Node(body, "documento")?.Value, "")))
         res.dimensioneFileAllegato = documento.Length.ToString()
         If Node(body, "pincodeInvianteCifrato")?.Value <> Server.Data.Root.Element("sistema730").@pincode Then
             res.codiceEsito = "E01"
@@ -66,23 +68,27 @@ Public Module Sistema730
         Return MtomReply(body, New XElement(XName.Get("inviaFileMtomResponse", "http://ejb.invioTelematicoSS730p.sanita.finanze.it/"), x))
     End Function
 
-    ''' <summary>The sending a datiInput names, after its pincode is checked.</summary>
-    Private Function Trova(body As XElement) As Invio
+    ''' <summary>The sending a datiInput names, after its pincode is checked; else Nothing and the negative outcome.</summary>
+    Private Function Trova(body As XElement, ByRef errore As String()) As Invio
+        errore = {"E01", "Pincode non valido"}
+        If Node(body, "pinCode")?.Value <> Server.Data.Root.Element("sistema730").@pincode Then Return Nothing
         Dim prot = Node(body, "protocollo")?.Value
         SyncLock Lock
             If prot IsNot Nothing AndAlso Invii.ContainsKey(prot) Then Return Invii(prot)
         End SyncLock
+        errore = {"E10", "Protocollo non trovato"}
         Return Nothing
     End Function
 
     Private Function Esito(req As Request) As Response
         If Not Authorized(req) Then Return Unauthorized()
         Dim body = BodyOf(req)
-        Dim inv = Trova(body)
+        Dim errore As String() = Nothing
+        Dim inv = Trova(body, errore)
         Dim res As New SR_Ricevuta730TXT.datiOutput
         If inv Is Nothing Then
             res.esitoChiamata = "1"
-            res.esitiNegativi = {New SR_Ricevuta730TXT.dettaglioEsitoNegativo With {.codice = "E10", .descrizione = "Protocollo non trovato"}}
+            res.esitiNegativi = {New SR_Ricevuta730TXT.dettaglioEsitoNegativo With {.codice = errore(0), .descrizione = errore(1)}}
         Else
             res.esitoChiamata = "0"
             res.esitiPositivi = {New SR_Ricevuta730TXT.dettaglioEsitoPositivo With {.protocollo = inv.Protocollo, .dataInvio = inv.Data, .stato = 2, .descrizione = "Elaborato",
@@ -94,11 +100,12 @@ Public Module Sistema730
     Private Function Csv(req As Request) As Response
         If Not Authorized(req) Then Return Unauthorized()
         Dim body = BodyOf(req)
-        Dim inv = Trova(body)
+        Dim errore As String() = Nothing
+        Dim inv = Trova(body, errore)
         Dim res As New SR_Ricevuta730CSV.datiOutput
         If inv Is Nothing Then
             res.esitoChiamata = "1"
-            res.esitiNegativi = {New SR_Ricevuta730CSV.dettaglioEsitoNegativo With {.codice = "E10", .descrizione = "Protocollo non trovato"}}
+            res.esitiNegativi = {New SR_Ricevuta730CSV.dettaglioEsitoNegativo With {.codice = errore(0), .descrizione = errore(1)}}
         Else
             res.esitoChiamata = "0"
             Dim text = "riga;errore" & vbCrLf & String.Join("", inv.Errori.Select(Function(e) e & vbCrLf))
@@ -110,11 +117,12 @@ Public Module Sistema730
     Private Function Pdf(req As Request) As Response
         If Not Authorized(req) Then Return Unauthorized()
         Dim body = BodyOf(req)
-        Dim inv = Trova(body)
+        Dim errore As String() = Nothing
+        Dim inv = Trova(body, errore)
         Dim res As New SR_Ricevuta730PDF.datiOutput
         If inv Is Nothing Then
             res.esitoChiamata = "1"
-            res.esitiNegativi = {New SR_Ricevuta730PDF.dettaglioEsitoNegativo With {.codice = "E10", .descrizione = "Protocollo non trovato"}}
+            res.esitiNegativi = {New SR_Ricevuta730PDF.dettaglioEsitoNegativo With {.codice = errore(0), .descrizione = errore(1)}}
         Else
             res.esitoChiamata = "0"
             res.esitiPositivi = New SR_Ricevuta730PDF.esitiPositivi With {.dettagliEsito = New SR_Ricevuta730PDF.dettaglioEsitoPositivo With {

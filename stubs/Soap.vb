@@ -2,8 +2,9 @@ Imports System.Xml
 Imports System.Xml.Serialization
 
 ''' <summary>
-''' SOAP 1.1 envelopes for the stand-ins: the body element of a request, a reply, a fault, and the
-''' XmlSerializer form of the proxy types of src/ (the wire format the control expects).
+''' SOAP 1.1 envelopes for the stand-ins: the body element of a request and its MTOM parts, a
+''' reply, a fault, and the XmlSerializer form of the proxy types of src/ (the wire format the
+''' control expects).
 ''' </summary>
 Public Module Soap
     Public ReadOnly Env As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
@@ -19,6 +20,17 @@ Public Module Soap
         Dim start = text.LastIndexOf("<", text.IndexOf("Envelope"))
         Dim closing = text.LastIndexOf("Envelope>") + "Envelope>".Length
         Return text.Substring(start, closing - start)
+    End Function
+
+    ''' <summary>The bytes of the MIME part of an MTOM request that an xop:Include names ("cid:" and its Content-ID).</summary>
+    Public Function Attachment(req As Request, href As String) As Byte()
+        Dim latin1 = Encoding.GetEncoding(28591)
+        Dim text = latin1.GetString(req.Body)
+        Dim boundary = RegularExpressions.Regex.Match(text, "boundary=""?([^"";\r\n]+)").Groups(1).Value
+        Dim id = text.IndexOf("Content-ID: <" & Uri.UnescapeDataString(href.Substring(4)) & ">", StringComparison.OrdinalIgnoreCase)
+        If id < 0 Then Return New Byte() {}
+        Dim start = text.IndexOf(vbCrLf & vbCrLf, id) + 4
+        Return latin1.GetBytes(text.Substring(start, text.IndexOf(vbCrLf & "--" & boundary, start) - start))
     End Function
 
     Public Function Reply(content As XElement) As Response

@@ -22,7 +22,8 @@ Public Class InrLabTests
         Assert.False(c.SendError, c.SendErrorMessage)
         Assert.Equal("Success", c.SendErrorMessage)
         Assert.Contains("SSN000111", c.XmlRequest)
-        c = Ctl("NOTIFYINREVENT", base, "SSN999999", "Nessuno")
+        ' Verdi has no MPI in the service: an NSS that is not his does not find him.
+        c = Ctl("NOTIFYINREVENT", base, "SSN999999", "Verdi")
         SendRequest(c)
         Assert.True(c.SendError)
         Assert.Equal("Paziente sconosciuto", c.SendErrorMessage)

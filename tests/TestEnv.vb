@@ -76,7 +76,15 @@ Public Module Host
 
     Public Function SendRequest(ctl As ZennoVo.InteropUserControl) As List(Of String)
         Dim m = GetType(ZennoVo.InteropUserControl).GetMethod("SendRequest", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return WithMsgBoxes(Sub() m.Invoke(ctl, Nothing))
+        ' Mono's HttpWebRequest may post its completion to the calling thread's WinForms
+        ' SynchronizationContext, which the blocked call never pumps: the call runs without one.
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+        Try
+            Return WithMsgBoxes(Sub() m.Invoke(ctl, Nothing))
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+        End Try
     End Function
 
     Public Function Field(ctl As ZennoVo.InteropUserControl, name As String) As Object
