@@ -15,9 +15,18 @@ fi
 work=$(mktemp -d)
 export ZENNOVO_CERTS=$work/certs XDG_CONFIG_HOME=$work/config MONO_IOMAP=all
 mkdir -p "$ZENNOVO_CERTS" && cd "$ZENNOVO_CERTS" || exit 1
-mk() { # name subject days: a self-signed certificate with its key, as .crt, .key and .p12
-  openssl req -x509 -newkey rsa:2048 -nodes -keyout "$1.key" -out "$1.crt" -days "$3" -subj "$2" ${4:+-addext "$4"} &&
-  openssl pkcs12 -export -legacy -in "$1.crt" -inkey "$1.key" -out "$1.p12" -passout pass:secret
+whole() { # true when every part of the RSA key $1 has its full length: Mono's store drops some others
+  openssl rsa -in "$1" -noout -text | awk '/^[a-zA-Z]/ { p = $1; next }
+    { gsub(/[ \t]/, ""); k = split($0, b, ":"); for (i = 1; i <= k; i++) if (b[i] != "" && !(n[p] == 0 && b[i] == "00")) n[p]++ }
+    END { m = n["modulus:"]; exit !(m > 0 && n["privateExponent:"] == m && n["prime1:"] * 2 == m && n["prime2:"] * 2 == m &&
+          n["exponent1:"] * 2 == m && n["exponent2:"] * 2 == m && n["coefficient:"] * 2 == m) }'
+}
+mk() { # name subject days: a self-signed certificate with its key, as .crt, .key and .p12; made again until its key is whole
+  for try in $(seq 20); do
+    openssl req -x509 -newkey rsa:2048 -nodes -keyout "$1.key" -out "$1.crt" -days "$3" -subj "$2" ${4:+-addext "$4"} || return 1
+    whole "$1.key" && break
+  done
+  whole "$1.key" && openssl pkcs12 -export -legacy -in "$1.crt" -inkey "$1.key" -out "$1.p12" -passout pass:secret
 } 2>/dev/null
 mk server "/CN=127.0.0.1" 2 "subjectAltName=IP:127.0.0.1" || exit 1
 mk client "/CN=TestClient/O=TestOrg" 400 || exit 1
