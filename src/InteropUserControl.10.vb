@@ -23,10 +23,10 @@ Partial Public Class InteropUserControl
             ' Needs m_codStruttura of at least six characters; characters four to six open the ID.
             m_uniqueID = m_codStruttura.Substring(3, 3) & m_labId & m_subCodStab & m_codUnOp & m_annoUID & m_documentoID
 
-            ' Local clock time with a fixed "+0100" suffix; the offset is not read from the system
-            ' time zone.
-            Dim stmp As String() = {(Now.Year).ToString(), Format(Now.Month, "00"), Format(Now.Day, "00"), _
-                                    Format(Now.Hour, "00"), Format(Now.Minute, "00"), Format(Now.Second, "00"), "+0100"}
+            ' Local clock time read once, with the offset the system time zone has at that moment.
+            Dim adesso As DateTimeOffset = DateTimeOffset.Now
+            Dim stmp As String() = {(adesso.Year).ToString(), Format(adesso.Month, "00"), Format(adesso.Day, "00"), _
+                                    Format(adesso.Hour, "00"), Format(adesso.Minute, "00"), Format(adesso.Second, "00"), adesso.ToString("zzz").Replace(":", "")}
             '20160909093505+0100
             Dim dataIns As String = String.Join("", stmp)
 

@@ -75,7 +75,9 @@ Partial Public Class InteropUserControl
                 End Try
 
 
-                If Ricevuta.Success Then
+                If m_SendError Or Ricevuta Is Nothing Then
+                    ' Nessuna risposta da leggere: chiamata fallita o servizio non INR
+                ElseIf Ricevuta.Success Then
                     m_SendError = False
                     m_SendErrorMessage = "Success"
                 Else
@@ -114,7 +116,9 @@ Partial Public Class InteropUserControl
                 End Try
 
 
-                If Ricevuta.Success Then
+                If m_SendError Or Ricevuta Is Nothing Then
+                    ' Nessuna risposta da leggere: chiamata fallita o servizio non INR
+                ElseIf Ricevuta.Success Then
                     m_SendError = False
                     m_SendErrorMessage = "Success"
                 Else
@@ -251,7 +255,7 @@ Partial Public Class InteropUserControl
             datiApplicativo.produttore = m_appCompany
             datiApplicativo.versione = m_appVer
             datiApplicativo.nonce = m_appNonce
-            datiApplicativo.created = Date.UtcNow.ToString("yyyy-MM-ddTHH:mm:ss") + "+01"
+            datiApplicativo.created = Date.Now.ToString("yyyy-MM-ddTHH:mm:sszz")
             Dim SHA1 As New System.Security.Cryptography.SHA1CryptoServiceProvider()
             datiApplicativo.applDigest = Convert.ToBase64String(SHA1.ComputeHash(System.Text.Encoding.UTF8.GetBytes(datiApplicativo.nonce + datiApplicativo.created + m_codiceApplicativo)))
             datiOperatore.codiceFiscale = m_CFOperatore
@@ -599,6 +603,7 @@ Partial Public Class InteropUserControl
 
                         strControlPathCsv = CurDir() + "\" + "Report" + m_annoMese + ".zip"
                         strExtractPath = CurDir() + "\" + "Report_Erogato" + "\" + m_annoMese
+                        If Directory.Exists(strExtractPath) Then Directory.Delete(strExtractPath, True)
                         ZipFile.ExtractToDirectory(strControlPathCsv, strExtractPath)
 
                         File.Delete(strControlPathCsv)
@@ -1140,8 +1145,6 @@ Partial Public Class InteropUserControl
                                                     m_Esenzione = "NO_DESCR"
                                                 End Try
 
-                                                m_Esenzione = Sezioni.Item(i).SelectSingleNode(xmlPath("component/structuredBody/component/section/text/content")).InnerText
-
                                                 Try
                                                     m_codEsenzioneReg = Sezioni.Item(i).SelectSingleNode(xmlPath("component/structuredBody/component/section/entry/act/code")).Attributes("code").Value
                                                 Catch ex As Exception
@@ -1192,7 +1195,6 @@ Partial Public Class InteropUserControl
                                             PrestazioneCM = "NO_DESCR"
                                         End Try
 
-                                        PrestazioneCM = dosePRVL.Item(p).InnerText
                                         RichiestaCDA = dosePrest.Item(p)
                                         CDAPrestaz.LoadXml(dosePrest.Item(p).OuterXml)
 
@@ -1524,8 +1526,10 @@ Partial Public Class InteropUserControl
                     m_SendError = True
                     m_SendErrorMessage = "Errore su invio richiesta: " + ex.ToString + vbLf
                 End Try
-                dataInizioValiditaIdSession = Ricevuta.infoToken.dataInizioValidita
-                dataFineValiditaIdSession = Ricevuta.infoToken.dataFineValidita
+                If Not m_SendError Then
+                    dataInizioValiditaIdSession = Ricevuta.infoToken.dataInizioValidita
+                    dataFineValiditaIdSession = Ricevuta.infoToken.dataFineValidita
+                End If
                 ServicePointManager.ServerCertificateValidationCallback = Nothing
 
 
@@ -1570,6 +1574,7 @@ Partial Public Class InteropUserControl
 
                             strControlPathCsv = CurDir() + "\" + "Report" + m_annoMese + ".zip"
                             strExtractPath = CurDir() + "\" + "Report_Erogato" + "\" + m_annoMese
+                            If Directory.Exists(strExtractPath) Then Directory.Delete(strExtractPath, True)
                             ZipFile.ExtractToDirectory(strControlPathCsv, strExtractPath)
 
                             File.Delete(strControlPathCsv)

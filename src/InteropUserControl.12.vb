@@ -58,7 +58,7 @@ Partial Public Class InteropUserControl
                                        New XElement("administrativeGenderCode",
                                          New XAttribute("code", pazienteGenere),
                                          New XAttribute("codeSystem", "2.16.840.1.113883.5.1"),
-                                         New XAttribute("displayName", "M")
+                                         New XAttribute("displayName", pazienteGenere)
                                         ),
                                         New XElement("birthTime",
                                          New XAttribute("value", pazienteDataNascita)
@@ -89,7 +89,7 @@ Partial Public Class InteropUserControl
         ' Branca, and any of these being Nothing throws. The XElement constructor enumerates
         ' the queries at once, so changing the list afterwards does not affect this element.
         ' The TICKET section carries TotTicket only as text. It then holds two coded amounts:
-        ' qualifier 2.1 carries QuotaFissa, and qualifier 2.2 carries Franchigia dated with
+        ' qualifier 2.1 carries QuotaFissa, and qualifier 2.2 carries Franchigia, both dated with
         ' dataSpedizione. The amounts are copied as strings, so the caller must supply a point
         ' decimal, for example "36.15" and not "36,15". The XComment nodes are written into
         ' the output next to each amt to mark which amount it is.
@@ -194,7 +194,7 @@ Partial Public Class InteropUserControl
                                 )
                             ),
                             New XElement("effectiveTime",
-                                New XAttribute("value", "20100215154546")
+                                New XAttribute("value", dataSpedizione)
                             ),
                             New XComment(" $quotaFissa "),
                             New XElement("amt",

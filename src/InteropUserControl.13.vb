@@ -23,8 +23,8 @@ Partial Public Class InteropUserControl
         If CausesValidation Then
             Dim ce = New CancelEventArgs()
             OnValidating(ce)
-            If ce.Cancel AndAlso (ActiveControl IsNot Nothing) Then
-                ActiveControl.Focus()
+            If ce.Cancel Then
+                If ActiveControl IsNot Nothing Then ActiveControl.Focus()
             Else
                 OnValidated(e)
             End If

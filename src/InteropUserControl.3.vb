@@ -93,9 +93,10 @@ Partial Public Class InteropUserControl
                     Case "ANNOMESE"
                         m_annoMese = value
                     Case "RUOLOISTITUZIONALE"
-                        ' Written straight into datiOperatore, so that object must exist before
-                        ' this field is set.
-                        datiOperatore.ruoloIstituzionale = value
+                        ' Written straight into datiOperatore, when that object exists.
+                        If Not datiOperatore Is Nothing Then
+                            datiOperatore.ruoloIstituzionale = value
+                        End If
                     Case "DATARIFERIMENTO"
                         m_dataRif = value
                     Case "CODSTATOPRESCRIZIONE"

@@ -100,7 +100,7 @@ Partial Public Class InteropUserControl
                                                         New XComment("<CX.6>" & vbLf &
                                                                      "                               <HD.1/>" & vbLf &
                                                                      "                               <HD.2/>" & vbLf &
-                                                                     "                               <HD.3/> "))),
+                                                                     "                               <HD.3/> ")),
                               New XComment("<PID.3>" & vbLf &
                                            "                       <CX.1>0000000</CX.1>" & vbLf &
                                            "                       <CX.2/>" & vbLf &
@@ -162,7 +162,7 @@ Partial Public Class InteropUserControl
                                            New XElement(XName.Get("CE.1", "urn:hl7-org:v2xml"), "100"),
                                            New XElement(XName.Get("CE.2", "urn:hl7-org:v2xml"), "ITALIA"),
                                            New XElement(XName.Get("CE.3", "urn:hl7-org:v2xml"), "ISTAT")
-                              ),
+                              )), ' end segmento PID
                               New XElement(XName.Get("PV1", "urn:hl7-org:v2xml"),
                                            New XElement(XName.Get("PV1.2", "urn:hl7-org:v2xml"), "A"),
                                            New XElement(XName.Get("PV1.8", "urn:hl7-org:v2xml"),
@@ -240,14 +240,9 @@ Partial Public Class InteropUserControl
                                ),
                                New XElement(XName.Get("OBX.4", "urn:hl7-org:v2xml"), """"""),
                                New XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"),
-                                            New XElement(XName.Get("ED.2", "urn:hl7-org:v2xml"), "multipart")
-                               ),
-                               New XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"),
-                                            New XElement(XName.Get("ED.3", "urn:hl7-org:v2xml"), "x-hl7-cda-level-one")
-                               ),
-                               New XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"),
-                                            New XElement(XName.Get("ED.4", "urn:hl7-org:v2xml"), "A")),
-                               New XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"),
+                                            New XElement(XName.Get("ED.2", "urn:hl7-org:v2xml"), "multipart"),
+                                            New XElement(XName.Get("ED.3", "urn:hl7-org:v2xml"), "x-hl7-cda-level-one"),
+                                            New XElement(XName.Get("ED.4", "urn:hl7-org:v2xml"), "A"),
                                             New XElement(XName.Get("ED.5", "urn:hl7-org:v2xml"),
                                                          mimePart)
                                ),

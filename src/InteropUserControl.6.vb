@@ -5,8 +5,8 @@ Partial Public Class InteropUserControl
 	''' Builds the MDM^T02 message as HL7 v2 XML. Every element uses the urn:hl7-org:v2xml
 	''' namespace, and the explicit xmlns attribute makes it the default, so elements serialize
 	''' without a prefix. Children follow segment and field number order, so a new field must go in
-	''' at its numbered position. OBX.5 is repeated four times, each holding one ED component with
-	''' mimePart as the data. Field values are copied in unchanged: a Nothing field becomes an empty
+	''' at its numbered position. OBX.5 holds one ED value: type, subtype, encoding and mimePart as
+	''' the data. Field values are copied in unchanged: a Nothing field becomes an empty
 	''' element, and no trimming or formatting is done here.
 	''' </summary>
 	Private Function FSE_SATR2Add(ByVal mimePart As String) As XDocument
@@ -107,12 +107,9 @@ Partial Public Class InteropUserControl
 						XElement(XName.Get("CE.1", "urn:hl7-org:v2xml"), m_uniqueID)), New _
 					XElement(XName.Get("OBX.4", "urn:hl7-org:v2xml")), New _
 					XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"), New _
-						XElement(XName.Get("ED.2", "urn:hl7-org:v2xml"), "multipart")), New _
-					XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"), New _
-						XElement(XName.Get("ED.3", "urn:hl7-org:v2xml"), "related")), New _
-					XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"), New _
-						XElement(XName.Get("ED.4", "urn:hl7-org:v2xml"), "A")), New _
-					XElement(XName.Get("OBX.5", "urn:hl7-org:v2xml"), New _
+						XElement(XName.Get("ED.2", "urn:hl7-org:v2xml"), "multipart"), New _
+						XElement(XName.Get("ED.3", "urn:hl7-org:v2xml"), "related"), New _
+						XElement(XName.Get("ED.4", "urn:hl7-org:v2xml"), "A"), New _
 						XElement(XName.Get("ED.5", "urn:hl7-org:v2xml"), mimePart)), New _
 					XElement(XName.Get("OBX.11", "urn:hl7-org:v2xml"), "F"), New _
 					XElement(XName.Get("OBX.14", "urn:hl7-org:v2xml"), New _

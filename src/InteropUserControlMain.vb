@@ -319,6 +319,7 @@ Partial Public Class InteropUserControl
         Array2File = 0
         Exit Function
 Array2File_Err:
+        If fs IsNot Nothing Then fs.Close()
         Array2File = -1
     End Function
 

@@ -201,13 +201,15 @@ Public Module SarPuglia
             New XElement(Hl7 + "component", New XElement(Hl7 + "structuredBody", New XElement(Hl7 + "component",
                 New XElement(Hl7 + "section", New XAttribute("ID", "PRESTAZIONI"),
                     New XElement(Hl7 + "text", New XElement(Hl7 + "list",
-                        From i In p.Elements("prestazione") Select New XElement(Hl7 + "item", New XElement(Hl7 + "content", i.@descrizione)))),
+                        From i In p.Elements("prestazione") Where i.@descrizione IsNot Nothing Select New XElement(Hl7 + "item", New XElement(Hl7 + "content", i.@descrizione)))),
                     From i In p.Elements("prestazione")
                     Select New XElement(Hl7 + "entry", New XElement(Hl7 + "observation",
                         New XElement(Hl7 + "code", New XAttribute("code", i.@codice),
                             New XElement(Hl7 + "originalText", New XElement(Hl7 + "reference", New XAttribute("value", "#" & i.@codice)))),
                         New XElement(Hl7 + "quantity", New XAttribute("value", i.@quantita)),
-                        New XElement(Hl7 + "value", New XAttribute("code", i.@catalogo)))))))))
+                        New XElement(Hl7 + "value", New XAttribute("code", i.@catalogo)))))),
+                If(p.@esenzione Is Nothing, Nothing, New XElement(Hl7 + "component", New XElement(Hl7 + "section", New XAttribute("ID", "ESENZIONI"),
+                    New XElement(Hl7 + "code", New XAttribute("code", p.@esenzione))))))))
     End Function
 
     Private Function Registra(body As XElement, op As XElement) As Response

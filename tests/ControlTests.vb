@@ -43,6 +43,11 @@ Public Class ControlTests
         Assert.Null(Field(ctl, "Richiesta"))
         Assert.Equal("", ctl.InputField("nre"))
 
+        ' A SAR field set on another group, before any SAR service, is not kept.
+        ctl.ServiceName = "INVIOCOVID-19"
+        ctl.InputField("RUOLOISTITUZIONALE") = "LAB"
+        Assert.Null(Field(ctl, "datiOperatore"))
+
         ' Group 3 keeps its fields on the control, where Send reads them.
         ctl.ServiceName = "GETPRESCRIZIONEIDENTIFICATA"
         ctl.InputField("nre") = "1600A4000000002"

@@ -22,6 +22,11 @@ Public Class InrLabTests
         Assert.False(c.SendError, c.SendErrorMessage)
         Assert.Equal("Success", c.SendErrorMessage)
         Assert.Contains("SSN000111", c.XmlRequest)
+        ' A call that fails keeps its own error, not the outcome of the reply before it.
+        c.Endpoint = Environment.GetEnvironmentVariable(base) & "/nessuno"
+        SendRequest(c)
+        Assert.True(c.SendError)
+        Assert.StartsWith("Errore su richiesta Web Service", c.SendErrorMessage)
         ' Verdi has no MPI in the service: an NSS that is not his does not find him.
         c = Ctl("NOTIFYINREVENT", base, "SSN999999", "Verdi")
         SendRequest(c)

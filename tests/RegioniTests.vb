@@ -54,6 +54,7 @@ Public Class RegioniTests
         Dim msg = XDocument.Parse(CStr(Field(c, "m_xmlMsg")))
         Dim v2 As XNamespace = "urn:hl7-org:v2xml"
         Assert.Equal("C1", msg.Descendants(v2 + "TXA.3").Single().Value)
+        Assert.Equal({"ED.2", "ED.3", "ED.4", "ED.5"}, msg.Descendants(v2 + "OBX.5").Single().Elements().Select(Function(e) e.Name.LocalName))
         Dim mime = msg.Descendants(v2 + "ED.5").Single().Value
         Assert.Contains("filename=""080LAB01SIER01.xml""", mime)
         Assert.Contains("filename=""080LAB01SIER01.pdf""", mime)
@@ -87,6 +88,9 @@ Public Class RegioniTests
             c.InputField(kv.Split("="c)(0)) = kv.Split("="c)(1)
         Next
         c.FSE_MakeCDA()
+        ' The document's time is the local clock with the offset it has now.
+        Dim ora = XDocument.Parse(CStr(Field(c, "m_xmlText"))).Root.Element(XNamespace.Get("urn:hl7-org:v3") + "effectiveTime").@value
+        Assert.InRange((DateTimeOffset.Now - DateTimeOffset.ParseExact(ora.Insert(17, ":"), "yyyyMMddHHmmsszzz", Globalization.CultureInfo.InvariantCulture)).TotalMinutes, 0, 2)
         c.MakeOutput()
         SendRequest(c)
         Assert.False(c.SendError, c.SendErrorMessage)

@@ -78,6 +78,9 @@ Public Class SarPugliaTests
         Assert.Equal("BNCLRA75B41F205X", d.CDAGetTag("recordTarget/patientRole/id", "extension"))
         Assert.Equal("90.44.3", d.OutputArray("CODPRODPREST", 0))
         Assert.Equal("Laura", Field(d, "m_AssNome"))
+        ' An exemption without text and an item without description keep their fallbacks.
+        Assert.Equal("NO_DESCR", Field(d, "m_Esenzione"))
+        Assert.Equal(" NO_DESCR (90.43.2 - 90432)", d.OutputArray("DESCRPRODPREST", 1))
 
         Dim e = NewControl("TEST-NESSUNO")
         Leggi(e, "160A00000000002", "BNCLRA75B41F205X", "4")
@@ -86,9 +89,9 @@ Public Class SarPugliaTests
     End Sub
 
     ''' <summary>J16 after J15 on the same control: the dispensing CDA, signed, registered.</summary>
-    Private Shared Function Registra(c As ZennoVo.InteropUserControl, data As String) As String
+    Private Shared Function Registra(c As ZennoVo.InteropUserControl, data As String, Optional genere As String = "M") As String
         Prepara(c, "SETREGISTRAEROGAZIONESPEC")
-        For Each kv In {"DATASPEDIZIONE=" & data, "ASSGENERE=M", "ASSDATANASCITA=19700101", "LABCF=NRINNA80A41A662Y", "LABNOME=Anna", "LABCOGNOME=Neri", "CODICECUP=160114",
+        For Each kv In {"DATASPEDIZIONE=" & data, "ASSGENERE=" & genere, "ASSDATANASCITA=19700101", "LABCF=NRINNA80A41A662Y", "LABNOME=Anna", "LABCOGNOME=Neri", "CODICECUP=160114",
                         "CODBRANCA=05", "TIPOOPERAZIONE=1", "TOTTICKET=0.00", "QUOTAFISSA=0.00", "FRANCHIGIA=0.00"}
             c.InputField(kv.Split("="c)(0)) = kv.Split("="c)(1)
         Next
@@ -108,6 +111,9 @@ Public Class SarPugliaTests
         Assert.Equal("160A00000000003", cda.Descendants(v3 + "inFulfillmentOf").Descendants(v3 + "id").Single().@extension)
         Assert.Equal("VRDGPP60C10L219K", cda.Descendants(v3 + "patientRole").Elements(v3 + "id").Single().@extension)
         Assert.Equal("2.16.840.1.113883.2.9.4.3.2", cda.Descendants(v3 + "patientRole").Elements(v3 + "id").Single().@root)
+        Assert.Equal({"20261205", "20261205"}, cda.Descendants(v3 + "FinancialTransaction").Select(Function(f) f.Element(v3 + "effectiveTime").@value))
+        Dim created = XDocument.Parse(c.XmlRequest).Descendants().First(Function(e) e.Name.LocalName = "created").Value
+        Assert.InRange((DateTimeOffset.Now - DateTimeOffset.ParseExact(created, "yyyy-MM-ddTHH:mm:sszz", Globalization.CultureInfo.InvariantCulture)).TotalMinutes, 0, 2)
         Assert.Equal("3", Stato("160A00000000003", "VRDGPP60C10L219K"))
 
         ' A second registration is refused: the anomaly is read through OutputArray.
@@ -141,7 +147,10 @@ Public Class SarPugliaTests
         Dim r = Ctl("GETREPORTEROGATOMENSILE")
         r.InputField("ANNOMESE") = annoMese
         SendRequest(r)
+        ' The same month asked again replaces what was extracted.
+        SendRequest(r)
         Assert.False(r.SendError, r.SendErrorMessage)
+        Assert.False(File.Exists(Path.Combine(CurDir(), "Report" & annoMese & ".zip")))
         Dim dir = Path.Combine(CurDir(), "Report_Erogato", annoMese)
         Dim csv = File.ReadAllText(Path.Combine(dir, "erogato_" & annoMese & ".csv"))
         Directory.Delete(dir, True)
@@ -187,9 +196,11 @@ Public Class SarPugliaTests
     Public Sub J20_MonthlyReport_ForeignPatientTakesTheStpRecordTarget()
         Dim c = NewControl("TEST-NESSUNO")
         Leggi(c, "160A00000000004", "STP1234567890123")
-        Dim iup = XDocument.Parse(Registra(c, "20260915")).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value
+        Dim iup = XDocument.Parse(Registra(c, "20260915", "F")).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value
         Dim v3 As XNamespace = "urn:hl7-org:v3"
-        Assert.Equal("2.16.840.1.113883.2.9.2.160.4.1", XDocument.Parse(c.CDAErogazione).Descendants(v3 + "patientRole").Elements(v3 + "id").Single().@root)
+        Dim cda = XDocument.Parse(c.CDAErogazione)
+        Assert.Equal("2.16.840.1.113883.2.9.2.160.4.1", cda.Descendants(v3 + "patientRole").Elements(v3 + "id").Single().@root)
+        Assert.Equal("F", cda.Descendants(v3 + "administrativeGenderCode").Single().@displayName)
         Assert.Contains(iup & ";160A00000000004;90.62.2;1;20260915", Report("202609"))
     End Sub
 

@@ -48,6 +48,11 @@ Public Class SistemaTSTests
         c.InputField("token") = "sconosciuto"
         SendRequest(c)
         Assert.Equal("002", Value(Xml(c.XmlResponse), "codEsito"))
+        ' A check that gets no reply reports the error.
+        Dim d = Ctl("DEMVERIDSESSION", "/nessuno")
+        d.InputField("token") = token
+        SendRequest(d)
+        Assert.True(d.SendError)
     End Sub
 
     Private Shared Function Dem(service As String, nre As String, cf As String, token As String) As ZennoVo.InteropUserControl
@@ -135,6 +140,10 @@ Public Class SistemaTSTests
         Assert.False(c.SendError, c.SendErrorMessage)
         Dim csv = Path.Combine(CurDir(), "Report_Erogato", "202611", "erogato_202611.csv")
         Assert.Contains("1600A4000000005;RSSMRA80A01H501U;90.44.3;1;2026-11-03 08:15:00", File.ReadAllText(csv))
+        ' The same month asked again replaces what was extracted.
+        SendRequest(c)
+        Assert.False(c.SendError, c.SendErrorMessage)
+        Assert.False(File.Exists(Path.Combine(CurDir(), "Report202611.zip")))
         Directory.Delete(Path.Combine(CurDir(), "Report_Erogato", "202611"), True)
     End Sub
 
