@@ -7,7 +7,7 @@ Imports System.Xml.Serialization
 Namespace SR_SAR_Puglia
 
 ''' <summary>
-''' Request and reply messages of the CVP operations that Reference.8.vb does not hold. Each body
+''' Request and reply messages of the CVP operations that Messages.vb does not hold. Each body
 ''' starts with datiOperatore and datiApplicativo; the order of the other members is the one the
 ''' stand-in in stubs/ reads.
 ''' </summary>
