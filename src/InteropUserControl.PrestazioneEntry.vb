@@ -21,29 +21,29 @@ Partial Public Class InteropUserControl
     Public Delegate Sub DblClickEventHandler()
     Public Delegate Sub WSErrorEventHandler()
 
-    Partial Friend Class a
+    Partial Friend Class PrestazioneEntry
         ''' <summary>
         ''' Written into the name element of the performing organization for every entry this
         ''' instance builds.
         ''' </summary>
-        Public ah As String
+        Public organizationName As String
         ''' <summary>
         ''' Used as the extension of the performer id under the Ministero Economia e Finanze root,
         ''' for every entry this instance builds.
         ''' </summary>
-        Public ai As String
+        Public performerCf As String
         ''' <summary>
         ''' Owning control. Its m_codPresidio fills the facility id under asOrganizationPartOf, so
-        ''' it must be set before ak is called.
+        ''' it must be set before BuildEntry is called.
         ''' </summary>
-        Public aj As InteropUserControl
+        Public owner As InteropUserControl
 
         ''' <summary>
         ''' Builds one complete entry for a single service. p must not be Nothing, because its
         ''' members are read with no check. Each call returns a new XElement, so one instance can
         ''' turn out several services.
         ''' </summary>
-        Public Function ak(p As Prestazione) As XElement
+        Public Function BuildEntry(p As Prestazione) As XElement
 
             ' If CodNaz is empty or only spaces, an XML comment takes the place of the
             ' prescribed-service entryRelationship. CodNota and TipoAccesso are compared
@@ -53,7 +53,7 @@ Partial Public Class InteropUserControl
             ' always the raw value, so "16869" and any unexpected value get the same display name.
             ' The xsi prefix is declared on this root element so the xsi:type attributes on
             ' effectiveTime and the MO amounts resolve.
-            ak = <entry xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance">
+            BuildEntry = <entry xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance">
                      <observation classCode="OBS" moodCode="PRMS">
                          <code code=<%= p.codice %> codeSystem="2.16.840.1.113883.2.9.2.160.6.11" codeSystemName="Catalogo Prestazioni della regione Puglia" codeSystemVersion="-">
                              <originalText>
@@ -79,14 +79,14 @@ Partial Public Class InteropUserControl
                          <performer>
                              <!--time value=<%= todayTime %>/(facoltativo)-->
                              <assignedEntity>
-                                 <id root="2.16.840.1.113883.2.9.4.3.2" extension=<%= ai %> assigningAuthorityName="Ministero Economia e Finanze"/>
+                                 <id root="2.16.840.1.113883.2.9.4.3.2" extension=<%= performerCf %> assigningAuthorityName="Ministero Economia e Finanze"/>
                                  <representedOrganization>
                                      <!--Codice Reparto-->
                                      <id root="2.16.840.1.113883.2.9.4.1.6" extension="0" assigningAuthorityName="Ministero della Salute"/>
-                                     <name><%= ah %></name>
+                                     <name><%= organizationName %></name>
                                      <!--Codice Presidio = Codice Struttura/Laboratorio/STS11-->
                                      <asOrganizationPartOf>
-                                         <id root="2.16.840.1.113883.2.9.4.1.2" extension=<%= aj.m_codPresidio %> assigningAuthorityName="Ministero della Salute"/>
+                                         <id root="2.16.840.1.113883.2.9.4.1.2" extension=<%= owner.m_codPresidio %> assigningAuthorityName="Ministero della Salute"/>
                                      </asOrganizationPartOf>
                                  </representedOrganization>
                              </assignedEntity>
