@@ -12,7 +12,7 @@ Partial Public Class InteropUserControl
         Get
             'Proprieta' di lettura (get)
             'verifico se è un servizio TS o TSFSE o Notificatore INR
-            If Not GruppoWS = 1 And Not GruppoWS = 2 And Not GruppoWS = 6 Then
+            If Not GruppoWS = GRUPPOWS_RIDEMA_SAC And Not GruppoWS = GRUPPOWS_730 And Not GruppoWS = GRUPPOWS_BRABELOR Then
                 Select Case UCase(FieldName)
                     Case "JSONTEXT"
                         Return m_JsonText
@@ -44,7 +44,7 @@ Partial Public Class InteropUserControl
         Set(value As String)
             ' Field names in this branch are matched case-insensitively through UCase, so "labCf"
             ' and "LABCF" reach the same field.
-            If GruppoWS <> 1 And GruppoWS <> 2 And GruppoWS <> 6 Then
+            If GruppoWS <> GRUPPOWS_RIDEMA_SAC And GruppoWS <> GRUPPOWS_730 And GruppoWS <> GRUPPOWS_BRABELOR Then
                 Select Case UCase(FieldName)
                     Case "SUBCODSTAB"
                         m_subCodStab = value

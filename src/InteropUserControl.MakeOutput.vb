@@ -97,7 +97,7 @@ Partial Public Class InteropUserControl
 
         ' Only group 5 builds a message; other values leave m_xmlMsg unchanged.
         Select Case GruppoWS
-            Case 5
+            Case GRUPPOWS_EMILIAROMAGNA
                 codiceReg = IIf(ServiceName.Contains("19T"), "C2", "C1")
                 ' The branches are tested in order, so a name matching several conditions takes
                 ' the first one.

@@ -44,7 +44,7 @@ Partial Public Class InteropUserControl
         Dim serviceAddress As New EndpointAddress(m_Endpoint)
 
         '> Gruppo Gestione Web 
-        If GruppoWS = 6 Then
+        If GruppoWS = GRUPPOWS_BRABELOR Then
             If Endpoint.Substring(0, 5) = "https" Then
                 Dim GesWebClient As New BrabeLor.LabServiceClient(myBind, serviceAddress)
 
@@ -128,7 +128,7 @@ Partial Public Class InteropUserControl
 
             End If
 
-        ElseIf GruppoWS = 5 Then
+        ElseIf GruppoWS = GRUPPOWS_EMILIAROMAGNA Then
             '> Gruppo il GOLD / FSE Puglia
             Dim GoldClient As New SR_SAR_EmiliaRomagna.solePortClient(myBind, serviceAddress)
             If Not (m_CertificateEnabled) Then
@@ -173,7 +173,7 @@ Partial Public Class InteropUserControl
             m_XmlResponse = BasAuth.LastResponseXML
             Exit Sub
 
-        ElseIf GruppoWS = 4 Then
+        ElseIf GruppoWS = GRUPPOWS_LOMBARDIA Then
             '> Gruppo FSE Puglia / Emilia Romagna / Piemonte
 
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
@@ -221,7 +221,7 @@ Partial Public Class InteropUserControl
 
             Exit Sub
 
-        ElseIf GruppoWS = 3 Then
+        ElseIf GruppoWS = GRUPPOWS_RIDEMA_SAR Then
             '> Gruppo SAR
             If InStr(m_appOptions, "SAR") = 0 Then
                 MsgBox(NOT_WSENABLED)
@@ -236,7 +236,7 @@ Partial Public Class InteropUserControl
 
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
-        ElseIf GruppoWS = 1 Then
+        ElseIf GruppoWS = GRUPPOWS_RIDEMA_SAC Then
             If InStr(m_appOptions, "SAR") = 0 Then
                 MsgBox(NOT_WSENABLED)
                 Exit Sub
@@ -250,7 +250,7 @@ Partial Public Class InteropUserControl
         Else
             BasAuth = New BasicAuthenticationBehavior(m_Username, m_Password)
         End If
-        If GruppoWS = 3 And Not (ServiceName.ToUpper = "GETRUOLISTRUTTUREOPERATORE") Then
+        If GruppoWS = GRUPPOWS_RIDEMA_SAR And Not (ServiceName.ToUpper = "GETRUOLISTRUTTUREOPERATORE") Then
             datiApplicativo.nome = m_appName
             datiApplicativo.produttore = m_appCompany
             datiApplicativo.versione = m_appVer
@@ -1588,7 +1588,7 @@ Partial Public Class InteropUserControl
         End Select
 
 
-        If GruppoWS = 3 Then
+        If GruppoWS = GRUPPOWS_RIDEMA_SAR Then
             m_XmlRequest = SecurityInterceptor.LastRequestXML
             m_XmlResponse = SecurityInterceptor.LastResponseXML
         Else

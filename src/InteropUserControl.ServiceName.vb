@@ -48,7 +48,7 @@ Partial Public Class InteropUserControl
             Select Case UCase(m_ServiceName)
 
                 Case "NOTIFYINREVENT"
-                    GruppoWS = 6
+                    GruppoWS = GRUPPOWS_BRABELOR
                     ' PatientID fields are reset to empty values on every selection of a group
                     ' 6 service, so values from a previous call are not carried into the new
                     ' request.
@@ -61,7 +61,7 @@ Partial Public Class InteropUserControl
                     Richiesta = New BrabeLor.INREvent
                     Ricevuta = New BrabeLor.Ack
                 Case "UPLOADINRRESULT"
-                    GruppoWS = 6
+                    GruppoWS = GRUPPOWS_BRABELOR
                     PatientID.Name = ""
                     PatientID.Surname = ""
                     PatientID.NSS = ""
@@ -78,14 +78,14 @@ Partial Public Class InteropUserControl
                     Richiesta = New BrabeLor.INRResut
                     Ricevuta = New BrabeLor.Ack
                 Case "INSERIMENTOTAMPONE"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New SR_COV19_STS_Inserimento.InserimentoTestSierologicoRichiesta
                     Ricevuta = New SR_COV19_STS_Inserimento.InserimentoTestSierologicoRicevuta
                     ' Only the two tampone services set OpzioniRequestIndex. Every other
                     ' service leaves the value from whatever was chosen before.
                     OpzioniRequestIndex = -1
                 Case "CANCELLAZIONETAMPONE"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New SR_COV19_STS_Cancellazione.CancellazioneTestSierologicoRichiesta
                     Ricevuta = New SR_COV19_STS_Cancellazione.CancellazioneTestSierologicoRicevuta
                     OpzioniRequestIndex = -1
@@ -96,14 +96,14 @@ Partial Public Class InteropUserControl
                 ' create no request or reply objects, so Richiesta and Ricevuta stay Nothing
                 ' after the clearing above.
                 Case "INVIOCOVID-19_ER", "INVIOCOVID-19T_ER", "ER_FSE_+", "ER_FSE_-"
-                    GruppoWS = 5
+                    GruppoWS = GRUPPOWS_EMILIAROMAGNA
                 Case "CANCELLACOVID-19_ER", "CANCELLACOVID-19T_ER"
-                    GruppoWS = 5
+                    GruppoWS = GRUPPOWS_EMILIAROMAGNA
                 Case "INVIOCOVID-19"
-                    GruppoWS = 4
+                    GruppoWS = GRUPPOWS_LOMBARDIA
 
                 Case "SETREGISTRAEROGAZIONESPEC"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Richiesta = New SR_SAR_Puglia.setRegistraErogazioneSpecRequest
                     bodyRequest = New SR_SAR_Puglia.setRegistraErogazioneSpecRequestBody
                     Ricevuta = New SR_SAR_Puglia.setRegistraErogazioneSpecResponse
@@ -113,7 +113,7 @@ Partial Public Class InteropUserControl
                     InitMember()
 
                 Case "SETSOSPENDIEROGAZIONERILASCIAPRESCRIZIONE"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Richiesta = New SR_SAR_Puglia.setSospendiErogazioneRilasciaPrescrizioneRequest
                     bodyRequest = New SR_SAR_Puglia.setSospendiErogazioneRilasciaPrescrizioneRequestBody
                     Ricevuta = New SR_SAR_Puglia.setSospendiErogazioneRilasciaPrescrizioneResponse
@@ -122,7 +122,7 @@ Partial Public Class InteropUserControl
                     InitMember()
 
                 Case "SETANNULLAEROGAZIONESPEC"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Richiesta = New SR_SAR_Puglia.setAnnullaErogazioneSpecRequest
                     bodyRequest = New SR_SAR_Puglia.setAnnullaErogazioneSpecRequestBody
                     Ricevuta = New SR_SAR_Puglia.setAnnullaErogazioneSpecResponse
@@ -131,7 +131,7 @@ Partial Public Class InteropUserControl
                     InitMember()
 
                 Case "GETREPORTEROGATOMENSILE"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Richiesta = New SR_SAR_Puglia.getReportErogatoMensileRequest
                     bodyRequest = New SR_SAR_Puglia.getReportErogatoMensileRequestBody
                     Ricevuta = New SR_SAR_Puglia.getReportErogatoMensileResponse
@@ -140,7 +140,7 @@ Partial Public Class InteropUserControl
                     InitMember()
 
                 Case "SETCAMBIOSTATOPRESCRIZIONE"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Richiesta = New SR_SAR_Puglia.setCambioStatoPrescrizioneRequest
                     bodyRequest = New SR_SAR_Puglia.setCambioStatoPrescrizioneRequestBody
                     Ricevuta = New SR_SAR_Puglia.setCambioStatoPrescrizioneResponse
@@ -151,12 +151,12 @@ Partial Public Class InteropUserControl
                 ' Only the reply object is created, and it comes from SR_SAR_PugliaServiceAAA
                 ' rather than SR_SAR_Puglia. Richiesta stays Nothing for this service.
                 Case "GETRUOLISTRUTTUREOPERATORE"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Ricevuta = New SR_SAR_PugliaServiceAAA.ruoliStruttureOperatoreResponse
                     InitMember()
 
                 Case "GETPRESCRIZIONEIDENTIFICATA"
-                    GruppoWS = 3
+                    GruppoWS = GRUPPOWS_RIDEMA_SAR
                     Richiesta = New SR_SAR_Puglia.getPrescrizioneIdentificataRequest
                     Ricevuta = New SR_SAR_Puglia.prescrizioneIdentificataResponse
                     bodyRequest = New SR_SAR_Puglia.getPrescrizioneIdentificataRequestBody
@@ -166,57 +166,57 @@ Partial Public Class InteropUserControl
                     InitMember()
 
                 Case "RICEVUTA730TXT"
-                    GruppoWS = 2
+                    GruppoWS = GRUPPOWS_730
                     Richiesta = New SR_Ricevuta730TXT.datiInput
                     Ricevuta = New SR_Ricevuta730TXT.datiOutput
 
                 Case "RICEVUTA730CSV"
-                    GruppoWS = 2
+                    GruppoWS = GRUPPOWS_730
                     Richiesta = New SR_Ricevuta730CSV.datiInput
                     Ricevuta = New SR_Ricevuta730CSV.datiOutput
 
                 Case "RICEVUTA730PDF"
-                    GruppoWS = 2
+                    GruppoWS = GRUPPOWS_730
                     Richiesta = New SR_Ricevuta730PDF.datiInput
                     Ricevuta = New SR_Ricevuta730PDF.datiOutput
 
                 Case "INVIOFILE730"
-                    GruppoWS = 2
+                    GruppoWS = GRUPPOWS_730
                     Richiesta = New SR_InvioFile730.proprietario
                     Ricevuta = New SR_InvioFile730.ricevutaInvio
 
                 Case "DEMVISUALIZZAEROGATO"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New VisualizzaErogato.VisualizzaErogatoRichiesta
                     Ricevuta = New VisualizzaErogato.VisualizzaErogatoRicevuta
 
                 Case "DEMINVIOEROGATO"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New InvioErogato.InvioErogatoRichiesta
                     Ricevuta = New InvioErogato.InvioErogatoRicevuta
 
                 Case "DEMANNULLAEROGATO"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New AnnullaErogato.AnnullaErogatoRichiesta
                     Ricevuta = New AnnullaErogato.AnnullaErogatoRicevuta
 
                 Case "DEMSOSPENDIEROGATO"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New SospendiErogato.SospendiErogatoRichiesta
                     Ricevuta = New SospendiErogato.SospendiErogatoRicevuta
 
                 Case "DEMREPORTEROGATOMENSILE"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New ReportErogatoMensile.ReportErogatoMensileRichiesta
                     Ricevuta = New ReportErogatoMensile.ReportErogatoMensileRicevuta
 
                 Case "DEMRICIDSESSION"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New A2FAuthService1.CreateAuthReq
                     Ricevuta = New A2FAuthService1.CreateAuthRes
 
                 Case "DEMVERIDSESSION"
-                    GruppoWS = 1
+                    GruppoWS = GRUPPOWS_RIDEMA_SAC
                     Richiesta = New A2FAuthService1.CheckTokenReq
                     Ricevuta = New A2FAuthService1.CheckTokenRes
 

@@ -57,7 +57,7 @@ Partial Public Class InteropUserControl
     Private Const GRUPPOWS_RIDEMA_SAC As Integer = 1
     Private Const GRUPPOWS_730 As Integer = 2
     Private Const GRUPPOWS_RIDEMA_SAR As Integer = 3
-    Private Const GRUPPOWS_TOSCANA As Integer = 4
+    Private Const GRUPPOWS_LOMBARDIA As Integer = 4
     Private Const GRUPPOWS_EMILIAROMAGNA As Integer = 5
     Private Const GRUPPOWS_BRABELOR As Integer = 6
 

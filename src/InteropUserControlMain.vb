@@ -23,7 +23,7 @@ Partial Public Class InteropUserControl
         Get
             Dim v As String
             Select Case GruppoWS
-                Case 3
+                Case GRUPPOWS_RIDEMA_SAR
                     Select Case UCase(FieldName)
                         Case "ID"
                             v = m_ElencoPrestazioni(ArrayIndex).ID
@@ -113,7 +113,7 @@ Partial Public Class InteropUserControl
         End Get
         Set(value As String)
             Select Case GruppoWS
-                Case 3
+                Case GRUPPOWS_RIDEMA_SAR
                     Select Case UCase(FieldName)
                         Case "ID"
                             m_ElencoPrestazioni(ArrayIndex).ID = value
