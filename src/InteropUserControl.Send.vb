@@ -357,7 +357,7 @@ Partial Public Class InteropUserControl
 
                 XmlCDA.LoadXml("<?xml version='1.0' encoding='UTF-8'?>" + CDAEstrazione.ToString)
 
-                m_CDAErogazione = XmlCDA.OuterXml.ToString
+                m_CDAErogazione = XmlCDA.OuterXml
 
                 CDAHash = SignSHA256(CDAEstrazione.ToString)
 

@@ -390,7 +390,7 @@ Partial Public Class InteropUserControl
             ' Any failure is turned into the text below instead of an exception, including the
             ' case where no CDA document has been loaded yet.
             Try
-                CDAPrescrizione = m_XmlCDA.OuterXml.ToString
+                CDAPrescrizione = m_XmlCDA.OuterXml
             Catch ex As Exception
                 CDAPrescrizione = "CDA di prescrizione ASSENTE"
             End Try

@@ -301,29 +301,28 @@ Public Class SoapSecurityHeader
 
 
 
-            Dim tmstmp As XmlElement
-            Dim TAGTAG As String
-            TAGTAG = "wsu:Timestamp"
-            tmstmp = DirectCast(doc2.GetElementsByTagName(TAGTAG)(0), XmlElement)
+            Dim element As XmlElement
+            Dim tagName As String
+            tagName = "wsu:Timestamp"
 
-            tmstmp = DirectCast(doc2.GetElementsByTagName(TAGTAG)(0), XmlElement)
-            If tmstmp Is Nothing Then
-                Throw New XmlException("Elemento" & TAGTAG & " non trovato")
+            element = DirectCast(doc2.GetElementsByTagName(tagName)(0), XmlElement)
+            If element Is Nothing Then
+                Throw New XmlException("Elemento" & tagName & " non trovato")
             End If
             ' This must be the exact element that was signed. Any change to Created or Expires
             ' after signing breaks the digest.
-            tmstmp.WriteTo(writer)
+            element.WriteTo(writer)
 
 
             ' Firma calcolata su Timestamp
-            TAGTAG = "Signature"
+            tagName = "Signature"
             ' The signature from GetXml has no prefix, so it is matched as "Signature". If signing
             ' failed it is absent, and the header goes out with only the token and timestamp.
-            tmstmp = DirectCast(doc2.GetElementsByTagName(TAGTAG)(0), XmlElement)
-            If tmstmp Is Nothing Then
+            element = DirectCast(doc2.GetElementsByTagName(tagName)(0), XmlElement)
+            If element Is Nothing Then
                 Exit Sub
             End If
-            tmstmp.WriteTo(writer)
+            element.WriteTo(writer)
 
 
         Else
@@ -333,8 +332,8 @@ Public Class SoapSecurityHeader
             writer.WriteAttributeString("wsu:Id", "cert")
             writer.WriteValue(encoded)
             writer.WriteEndElement()
-            Dim Optimus1 As Integer = 0 ' scelta tra tazione contenuta (==0 oppure ==1, va lasciato in versione costante)
-            If (Optimus1 = 0) Then
+            Dim timestampMode As Integer = 0 ' scelta tra tazione contenuta (==0 oppure ==1, va lasciato in versione costante)
+            If (timestampMode = 0) Then
                 writer.WriteStartElement("wsu", "Timestamp", NAMESPACEURI_WSSECURITY_WSU)
                 writer.WriteAttributeString("wsu:Id", tsID)
                 writer.WriteStartElement("wsu:Created")
@@ -345,16 +344,16 @@ Public Class SoapSecurityHeader
                 writer.WriteEndElement()
                 writer.WriteEndElement()
             End If
-            If (Optimus1 = 1) Then
+            If (timestampMode = 1) Then
                 Dim tmstmp As XmlElement
                 Dim tmstmpText As String
-                Dim TAGTAG As String
-                TAGTAG = "wsu:Timestamp"
-                tmstmp = DirectCast(doc2.GetElementsByTagName(TAGTAG)(0), XmlElement)
+                Dim tagName As String
+                tagName = "wsu:Timestamp"
+                tmstmp = DirectCast(doc2.GetElementsByTagName(tagName)(0), XmlElement)
                 If tmstmp Is Nothing Then
                     Throw New XmlException("Elemento Timestamp non trovato")
                 End If
-                tmstmpText = tmstmp.OuterXml.ToString
+                tmstmpText = tmstmp.OuterXml
                 writer.WriteString(tmstmpText)
             End If
 
