@@ -1,5 +1,5 @@
 ''' <summary>
-''' The licence (J30) and the routing rules every job rests on.
+''' The licence and the routing rules every job rests on.
 ''' </summary>
 Public Class ControlTests
     <Fact>

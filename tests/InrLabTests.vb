@@ -1,5 +1,5 @@
 ''' <summary>
-''' J26-J27: the INR lab service (group 6) over https and over http, against stubs/InrLab.vb.
+''' The INR lab service (group 6) over https and over http, against stubs/InrLab.vb.
 ''' </summary>
 Public Class InrLabTests
     Private Shared Function Ctl(service As String, base As String, nss As String, cognome As String) As ZennoVo.InteropUserControl
@@ -16,7 +16,7 @@ Public Class InrLabTests
     <Theory>
     <InlineData("STUB_HTTPS")>
     <InlineData("STUB_HTTP")>
-    Public Sub J26_NotifiesAnEventForAKnownPatientOnly(base As String)
+    Public Sub NotifiesAnEventForAKnownPatientOnly(base As String)
         Dim c = Ctl("NOTIFYINREVENT", base, "SSN000111", "Rossi")
         SendRequest(c)
         Assert.False(c.SendError, c.SendErrorMessage)
@@ -46,7 +46,7 @@ Public Class InrLabTests
     End Function
 
     <Fact>
-    Public Sub J27_UploadsResultsUntilThePrescriptionIsUsedUp()
+    Public Sub UploadsResultsUntilThePrescriptionIsUsedUp()
         For Each base In {"STUB_HTTPS", "STUB_HTTP"}
             Dim c = Upload(base, "SSN000111", "Rossi", "RX-INR-1", "2")
             Assert.False(c.SendError, c.SendErrorMessage)

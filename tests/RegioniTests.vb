@@ -1,5 +1,5 @@
 ''' <summary>
-''' J21-J25: Lombardia (group 4) and Emilia-Romagna SOLE (group 5) against stubs/Lombardia.vb and
+''' Lombardia (group 4) and Emilia-Romagna SOLE (group 5) against stubs/Lombardia.vb and
 ''' stubs/Sole.vb, on the port that requires the client certificate.
 ''' </summary>
 Public Class RegioniTests
@@ -20,7 +20,7 @@ Public Class RegioniTests
     End Function
 
     <Fact>
-    Public Sub J21_PostsTheResultOrGetsTheHttpError()
+    Public Sub PostsTheResultOrGetsTheHttpError()
         Dim c = Ctl("INVIOCOVID-19", "/lombardia")
         c.InputField("JSONTEXT") = "{""codiceFiscale"":""RSSMRA80A01H501U"",""dataPrelievo"":""2026-12-01"",""tipoTest"":""TAMPONE"",""esito"":""NEGATIVO""}"
         SendRequest(c)
@@ -49,7 +49,7 @@ Public Class RegioniTests
     End Function
 
     <Fact>
-    Public Sub J22_J23_CovidResultIsAddedThenCancelled()
+    Public Sub CovidResultIsAddedThenCancelled()
         Dim c = Covid("InvioCovid-19_ER", "SIER01", True)
         Dim msg = XDocument.Parse(CStr(Field(c, "m_xmlMsg")))
         Dim v2 As XNamespace = "urn:hl7-org:v2xml"
@@ -79,7 +79,7 @@ Public Class RegioniTests
     End Sub
 
     <Fact>
-    Public Sub J24_J25_LabReportIsDeliveredThenWithdrawn()
+    Public Sub LabReportIsDeliveredThenWithdrawn()
         Dim c = Ctl("ER_FSE_+", "/sole")
         For Each kv In {"CODSTRUTTURA=080105", "LABID=LAB01", "SUBCODSTAB=01", "CODUNOP=UO1", "ANNOUID=2026", "DOCUMENTOID=REF77",
                         "CFASSISTITO=BNCLRA75B41F205X", "ASSNOME=Laura", "ASSCOGNOME=Bianchi", "ASSGENERE=F", "ASSDATANASCITA=19750201",

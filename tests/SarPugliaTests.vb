@@ -1,12 +1,12 @@
 ''' <summary>
-''' J14-J20: SAR Puglia (group 3) through the control against stubs/SarPuglia.vb, with the
+''' SAR Puglia (group 3) through the control against stubs/SarPuglia.vb, with the
 ''' operator's certificate found by CertCN in Mono's store.
 ''' </summary>
 Public Class SarPugliaTests
     Private Shared ReadOnly Https As String = Environment.GetEnvironmentVariable("STUB_HTTPS")
 
     Public Sub New()
-        ' J15 saves its reply where the host's machine has C:\Labnetw (MONO_IOMAP=all).
+        ' Leggi saves the reply where the host's machine has C:\Labnetw (MONO_IOMAP=all).
         Directory.CreateDirectory("C:/Labnetw")
     End Sub
 
@@ -26,7 +26,7 @@ Public Class SarPugliaTests
         Return c
     End Function
 
-    ''' <summary>J15 on a control, as the host does before dispensing.</summary>
+    ''' <summary>Reads a prescription on a control, as the host does before dispensing.</summary>
     Private Shared Sub Leggi(c As ZennoVo.InteropUserControl, nre As String, cf As String, Optional tipoOperazione As String = "1")
         Prepara(c, "GETPRESCRIZIONEIDENTIFICATA")
         c.InputField("NRE") = nre
@@ -44,7 +44,7 @@ Public Class SarPugliaTests
     End Function
 
     <Fact>
-    Public Sub J14_RolesOfTheOperator()
+    Public Sub RolesOfTheOperator()
         Dim c = Ctl("GETRUOLISTRUTTUREOPERATORE")
         SendRequest(c)
         Assert.False(c.SendError, c.SendErrorMessage & c.XmlResponse)
@@ -60,7 +60,7 @@ Public Class SarPugliaTests
     End Sub
 
     <Fact>
-    Public Sub J15_PrescriptionInBothForms()
+    Public Sub PrescriptionInBothForms()
         Dim c = NewControl("TEST-NESSUNO")
         Leggi(c, "160A00000000001", "RSSMRA80A01H501U")
         Assert.Equal("Mario", Field(c, "m_AssNome"))
@@ -88,7 +88,7 @@ Public Class SarPugliaTests
         Assert.Equal("Corso Italia 5 Lecce", Field(e, "m_AssIndirizzo"))
     End Sub
 
-    ''' <summary>J16 after J15 on the same control: the dispensing CDA, signed, registered.</summary>
+    ''' <summary>After Leggi on the same control: the dispensing CDA, signed, registered.</summary>
     Private Shared Function Registra(c As ZennoVo.InteropUserControl, data As String, Optional genere As String = "M") As String
         Prepara(c, "SETREGISTRAEROGAZIONESPEC")
         For Each kv In {"DATASPEDIZIONE=" & data, "ASSGENERE=" & genere, "ASSDATANASCITA=19700101", "LABCF=NRINNA80A41A662Y", "LABNOME=Anna", "LABCOGNOME=Neri", "CODICECUP=160114",
@@ -100,7 +100,7 @@ Public Class SarPugliaTests
     End Function
 
     <Fact>
-    Public Sub J16_RegistersTheSignedDispensingCda()
+    Public Sub RegistersTheSignedDispensingCda()
         Dim c = NewControl("TEST-NESSUNO")
         Leggi(c, "160A00000000003", "VRDGPP60C10L219K")
         Dim risposta = Registra(c, "20261205")
@@ -126,7 +126,7 @@ Public Class SarPugliaTests
     End Sub
 
     <Fact>
-    Public Sub J17_SuspendsAndReleases()
+    Public Sub SuspendsAndReleases()
         Dim c = Ctl("SETSOSPENDIEROGAZIONERILASCIAPRESCRIZIONE")
         c.InputField("NRE") = "160A00000000005"
         c.InputField("CFASSISTITO") = "NREGNN55D12H501A"
@@ -135,14 +135,14 @@ Public Class SarPugliaTests
         Assert.Equal("2", Stato("160A00000000005", "NREGNN55D12H501A"))
     End Sub
 
-    ''' <summary>J15 then J16 on a new control; gives the IUP of the dispensing.</summary>
+    ''' <summary>Leggi then Registra on a new control; gives the IUP of the dispensing.</summary>
     Private Shared Function Eroga(nre As String, cf As String, data As String) As String
         Dim c = NewControl("TEST-NESSUNO")
         Leggi(c, nre, cf)
         Return XDocument.Parse(Registra(c, data)).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value
     End Function
 
-    ''' <summary>J20: the monthly report, as the host finds it extracted.</summary>
+    ''' <summary>The monthly report, as the host finds it extracted.</summary>
     Private Shared Function Report(annoMese As String) As String
         Dim r = Ctl("GETREPORTEROGATOMENSILE")
         r.InputField("ANNOMESE") = annoMese
@@ -158,7 +158,7 @@ Public Class SarPugliaTests
     End Function
 
     <Fact>
-    Public Sub J18_CancelsADispensingByItsIup_TheNextOneTakesANewIup()
+    Public Sub CancelsADispensingByItsIup_TheNextOneTakesANewIup()
         Dim primo = Eroga("160A00000000006", "GLLMRC85E15A662P", "20260810")
         Dim secondo = Eroga("160A00000000007", "FRNSRA90M50L049T", "20260811")
         Assert.Equal("3", Stato("160A00000000006", "GLLMRC85E15A662P"))
@@ -179,7 +179,7 @@ Public Class SarPugliaTests
     End Sub
 
     <Fact>
-    Public Sub J19_ChangesTheStateThatJ15Reads()
+    Public Sub ChangesTheStateThatTheReadingShows()
         Dim c = Ctl("SETCAMBIOSTATOPRESCRIZIONE")
         c.InputField("NRE") = "160A00000000002"
         c.InputField("CFASSISTITO") = "BNCLRA75B41F205X"
@@ -193,7 +193,7 @@ Public Class SarPugliaTests
     End Sub
 
     <Fact>
-    Public Sub J20_MonthlyReport_ForeignPatientTakesTheStpRecordTarget()
+    Public Sub MonthlyReport_ForeignPatientTakesTheStpRecordTarget()
         Dim c = NewControl("TEST-NESSUNO")
         Leggi(c, "160A00000000004", "STP1234567890123")
         Dim iup = XDocument.Parse(Registra(c, "20260915", "F")).Descendants().First(Function(e) e.Name.LocalName = "IUP").Value

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10-J13: the 730 expenses file and its outcome (group 2) through the control against
+''' The 730 expenses file and its outcome (group 2) through the control against
 ''' stubs/Sistema730.vb.
 ''' </summary>
 Public Class Sistema730Tests
@@ -17,7 +17,7 @@ Public Class Sistema730Tests
         Return d
     End Function
 
-    ''' <summary>J10: sends a file of 80 records (some KB: Mono's client puts it in a MIME part of
+    ''' <summary>Sends a file of 80 records (some KB: Mono's client puts it in a MIME part of
     ''' its own), the 41st of them wrong; gives its protocol.</summary>
     Private Shared Function Invia(pincode As String) As ZennoVo.InteropUserControl
         Dim d = Dir()
@@ -35,7 +35,7 @@ Public Class Sistema730Tests
     End Function
 
     <Fact>
-    Public Sub J10_SendsTheFileAndGetsAProtocol()
+    Public Sub SendsTheFileAndGetsAProtocol()
         Dim c = Invia("PINCIFRATO0123456789")
         Assert.Equal("000", Value(c.XmlResponse, "codiceEsito"))
         Assert.Matches("^24\d{10}$", Value(c.XmlResponse, "protocollo"))
@@ -57,7 +57,7 @@ Public Class Sistema730Tests
     End Function
 
     <Fact>
-    Public Sub J11_OutcomeOfTheSending()
+    Public Sub OutcomeOfTheSending()
         Dim protocollo = Value(Invia("PINCIFRATO0123456789").XmlResponse, "protocollo")
         Dim c = Ricevuta("RICEVUTA730TXT", "/730/esito", protocollo, Dir())
         Assert.Equal("80", Value(c.XmlResponse, "nInviati"))
@@ -66,7 +66,7 @@ Public Class Sistema730Tests
     End Sub
 
     <Fact>
-    Public Sub J12_J13_CsvAndPdfWrittenWhereTheHostAsked()
+    Public Sub CsvAndPdfWrittenWhereTheHostAsked()
         Dim protocollo = Value(Invia("PINCIFRATO0123456789").XmlResponse, "protocollo")
         Dim d = Dir()
         Ricevuta("RICEVUTA730CSV", "/730/csv", protocollo, d)

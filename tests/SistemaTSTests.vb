@@ -1,5 +1,5 @@
 ''' <summary>
-''' J01-J09: Sistema TS (group 1) through the control against the stand-in of stubs/SistemaTS.vb.
+''' Sistema TS (group 1) through the control against the stand-in of stubs/SistemaTS.vb.
 ''' </summary>
 Public Class SistemaTSTests
     Private Shared ReadOnly Https As String = Environment.GetEnvironmentVariable("STUB_HTTPS")
@@ -20,7 +20,7 @@ Public Class SistemaTSTests
         Return doc.Descendants().First(Function(e) e.Name.LocalName = name).Value
     End Function
 
-    ''' <summary>J01: a two-factor session for the operator; the token comes back in XmlResponse.</summary>
+    ''' <summary>A two-factor session for the operator; the token comes back in XmlResponse.</summary>
     Private Shared Function NewSession() As String
         Dim c = Ctl("DEMRICIDSESSION", "/a2f")
         c.InputField("identificativo.tipo") = "CF"
@@ -34,7 +34,7 @@ Public Class SistemaTSTests
     End Function
 
     <Fact>
-    Public Sub J01_J02_SessionIsCreatedAndChecked()
+    Public Sub SessionIsCreatedAndChecked()
         Dim token = NewSession()
         Dim c = Ctl("DEMVERIDSESSION", "/a2f")
         c.InputField("identificativo.tipo") = "CF"
@@ -65,7 +65,7 @@ Public Class SistemaTSTests
     End Function
 
     <Fact>
-    Public Sub J03_ReadsPrescriptionOrItsError()
+    Public Sub ReadsPrescriptionOrItsError()
         Dim token = NewSession()
         Dim c = Dem("DEMVISUALIZZAEROGATO", "1600A4000000001", "RSSMRA80A01H501U", token)
         SendRequest(c)
@@ -98,7 +98,7 @@ Public Class SistemaTSTests
     End Function
 
     <Fact>
-    Public Sub J04_SendsWhatWasDispensed()
+    Public Sub SendsWhatWasDispensed()
         Dim token = NewSession()
         Dim c = Invio("1600A4000000002", "BNCLRA75B41F205X", token, "2026-12-10 09:30:00", "90.99.9")
         Assert.Contains("Prestazione 90.99.9 non prescritta", c.XmlResponse)
@@ -109,7 +109,7 @@ Public Class SistemaTSTests
     End Sub
 
     <Fact>
-    Public Sub J05_SuspendsADispensing()
+    Public Sub SuspendsADispensing()
         Dim token = NewSession()
         Dim c = Dem("DEMSOSPENDIEROGATO", "1600A4000000003", "VRDGPP60C10L219K", token)
         SendRequest(c)
@@ -118,7 +118,7 @@ Public Class SistemaTSTests
     End Sub
 
     <Fact>
-    Public Sub J06_CancelsOnlyWhatWasSent()
+    Public Sub CancelsOnlyWhatWasSent()
         Dim token = NewSession()
         Dim c = Dem("DEMANNULLAEROGATO", "1600A4000000004", "VRDGPP60C10L219K", token)
         SendRequest(c)
@@ -131,7 +131,7 @@ Public Class SistemaTSTests
     End Sub
 
     <Fact>
-    Public Sub J07_MonthlyReportIsExtracted()
+    Public Sub MonthlyReportIsExtracted()
         Dim token = NewSession()
         Invio("1600A4000000005", "RSSMRA80A01H501U", token, "2026-11-03 08:15:00", "90.44.3")
         Dim c = Ctl("DEMREPORTEROGATOMENSILE", "/dem")
@@ -148,7 +148,7 @@ Public Class SistemaTSTests
     End Sub
 
     <Fact>
-    Public Sub J08_J09_SerologyTestIsInsertedAndCancelledOnce()
+    Public Sub SerologyTestIsInsertedAndCancelledOnce()
         Dim c = Ctl("INSERIMENTOTAMPONE", "/sierologico")
         c.InputField("cfAssistito") = "RSSMRA80A01H501U"
         c.InputField("dataEsecuzioneTestSierologico") = "2026-12-01"

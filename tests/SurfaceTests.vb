@@ -1,17 +1,17 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' J28-J34: the rest of the control's surface.
+''' The rest of the control's surface.
 ''' </summary>
 Public Class SurfaceTests
     <Fact>
-    Public Sub J28_TestServiceShowsTestOk()
+    Public Sub TestServiceShowsTestOk()
         Dim texts = WithMsgBoxes(Sub() NewControl("TEST-VELNOVAN"))
         Assert.Equal({"Test OK"}, texts)
     End Sub
 
     <Fact>
-    Public Sub J29_CertificateExpiringSoonIsWarnedOnce_UnknownCNListsTheOthers()
+    Public Sub CertificateExpiringSoonIsWarnedOnce_UnknownCNListsTheOthers()
         Dim c As New ZennoVo.InteropUserControl
         Dim texts = WithMsgBoxes(Sub() c.CertCN = "ExpiringSoon")
         Assert.Single(texts)
@@ -27,7 +27,7 @@ Public Class SurfaceTests
     End Sub
 
     <Fact>
-    Public Sub J31_ColoursVisibilityEventsAndValidation()
+    Public Sub ColoursVisibilityEventsAndValidation()
         Dim c As New ZennoVo.InteropUserControl
         c.ForegroundColor = &HFF
         Assert.Equal(Color.Red.ToArgb(), c.ForeColor.ToArgb())
@@ -51,7 +51,7 @@ Public Class SurfaceTests
     End Sub
 
     <Fact>
-    Public Sub J32_RegisterWritesAndUnregisterRemovesTheComKeys()
+    Public Sub RegisterWritesAndUnregisterRemovesTheComKeys()
         Dim t = GetType(ZennoVo.InteropUserControl)
         Dim key = "CLSID\{" & ZennoVo.InteropUserControl.ClassId & "}"
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
@@ -72,7 +72,7 @@ Public Class SurfaceTests
     End Sub
 
     <Fact>
-    Public Sub J33_PostsTheMessageWithTheClientCertificate()
+    Public Sub PostsTheMessageWithTheClientCertificate()
         Dim base = Environment.GetEnvironmentVariable("STUB_CLIENTCERT")
         Setting("LogCertPath", Path.Combine(CertDir, "client.p12"))
         Setting("LogCertPassword", "secret")
@@ -87,7 +87,7 @@ Public Class SurfaceTests
     End Sub
 
     <Fact>
-    Public Sub J34_FindsTheElementByNameOrNothing()
+    Public Sub FindsTheElementByNameOrNothing()
         Dim doc As New XmlDocument
         doc.LoadXml("<r><a><elencoIncarichi n='2'><incarico><cod>1</cod><desc>x</desc></incarico></elencoIncarichi></a></r>")
         Dim c As New ZennoVo.InteropUserControl
