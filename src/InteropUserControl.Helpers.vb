@@ -290,60 +290,9 @@ Partial Public Class InteropUserControl
         Return New String(c)
     End Function
 
-    ' Server certificate callbacks, set only when CertificateEnabled is False: the server's
+    ' Server certificate callback, set only when CertificateEnabled is False: the server's
     ' certificate is accepted as it is.
     Private Function Validation(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation1(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function ValidationGold(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation3(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation4(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation5(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation7(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation8(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation10(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation13(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation15(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation23(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation27(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation29(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation31(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation33(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation43(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
-        Return True
-    End Function
-    Private Function Validation45(sender As Object, cert As X509Certificate, chain As X509Chain, errs As SslPolicyErrors) As Boolean
         Return True
     End Function
 

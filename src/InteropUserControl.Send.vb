@@ -92,7 +92,7 @@ Partial Public Class InteropUserControl
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation1)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 BasAuth = New BasicAuthenticationBehavior("", "")
@@ -132,7 +132,7 @@ Partial Public Class InteropUserControl
             '> Gruppo il GOLD / FSE Puglia
             Dim GoldClient As New SR_SAR_EmiliaRomagna.solePortClient(myBind, serviceAddress)
             If Not (m_CertificateEnabled) Then
-                ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidationGold)
+                ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
             Else
                 ServicePointManager.ServerCertificateValidationCallback = Nothing
             End If
@@ -272,7 +272,7 @@ Partial Public Class InteropUserControl
                 '> Entrust binding
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation3)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 serviceClient.Endpoint.Behaviors.Add(BasAuth)
@@ -295,7 +295,7 @@ Partial Public Class InteropUserControl
                 '> Entrust binding
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation5)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 serviceClient.Endpoint.Behaviors.Add(BasAuth)
@@ -321,7 +321,7 @@ Partial Public Class InteropUserControl
                 Dim CDAHash As String
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation7)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -439,7 +439,7 @@ Partial Public Class InteropUserControl
                 Dim servicePuglia As New SR_SAR_Puglia.CVPClient(myBind, serviceAddress)
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation4)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -476,7 +476,7 @@ Partial Public Class InteropUserControl
                 Dim servicePuglia As New SR_SAR_Puglia.CVPClient(myBind, serviceAddress)
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation8)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -517,7 +517,7 @@ Partial Public Class InteropUserControl
                 Dim servicePuglia As New SR_SAR_Puglia.CVPClient(myBind, serviceAddress)
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation10)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -559,7 +559,7 @@ Partial Public Class InteropUserControl
                 Dim servicePuglia As New SR_SAR_Puglia.CVPClient(myBind, serviceAddress)
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation13)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -616,7 +616,7 @@ Partial Public Class InteropUserControl
                 Dim servicePuglia As New SR_SAR_PugliaServiceAAA.AAAClient(myBind, serviceAddress)
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation23)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -686,7 +686,7 @@ Partial Public Class InteropUserControl
                 Dim servicePuglia As New SR_SAR_Puglia.CVPClient(myBind, serviceAddress)
 
                 If Not (m_CertificateEnabled) Then
-                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation15)
+                    System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 Else
                     System.Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                 End If
@@ -1334,7 +1334,7 @@ Partial Public Class InteropUserControl
                 '> Entrust binding
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation27)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 ricevutaClient.Endpoint.Behaviors.Add(BasAuth)
@@ -1354,7 +1354,7 @@ Partial Public Class InteropUserControl
                 '> Entrust binding
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation29)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 ricevutaClient.Endpoint.Behaviors.Add(BasAuth)
@@ -1377,7 +1377,7 @@ Partial Public Class InteropUserControl
 
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation31)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 ricevutaClient.Endpoint.Behaviors.Add(BasAuth)
@@ -1402,7 +1402,7 @@ Partial Public Class InteropUserControl
 
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation33)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
 
                 invioFileClient.Endpoint.Behaviors.Add(BasAuth)
@@ -1497,7 +1497,7 @@ Partial Public Class InteropUserControl
                 '> Entrust binding
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation43)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
                 AuthClient.Endpoint.Behaviors.Add(BasAuth)
                 Richiesta.identificativo = Identificativo
@@ -1515,7 +1515,7 @@ Partial Public Class InteropUserControl
 
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 If Not (m_CertificateEnabled) Then
-                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation45)
+                    ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf Validation)
                 End If
                 AuthClient.Endpoint.Behaviors.Add(BasAuth)
                 Richiesta.identificativo = Identificativo
