@@ -315,7 +315,6 @@ Partial Public Class InteropUserControl
                 Dim prescrizioneDiffe As SR_SAR_Puglia.prescrizioneDiff = New SR_SAR_Puglia.prescrizioneDiff
                 prescrizioneDiffe.elencoDettagliPrescrizioniDiff = New SR_SAR_Puglia.elencoDettagliPrescrizioniDiff
 
-                Dim xtmp As String
                 Dim headerId As String
                 Dim CDAEstrazione As XDocument
                 Dim CDAHash As String
@@ -330,9 +329,8 @@ Partial Public Class InteropUserControl
 
                 '> Costruzione velocizzata CDA Header
                 headerId = m_nre + "E" + m_dataSpedizione + Format(Date.UtcNow.Millisecond, "000")
-                xtmp = m_Maggiortutela
                 CDAEstrazione = New XDocument
-                CDAEstrazione.Add(cda_headers(headerId, m_dataSpedizione, xtmp))
+                CDAEstrazione.Add(cda_headers(headerId, m_dataSpedizione, m_Maggiortutela))
 
                 If Val(Mid(m_cfAssistito, 4)) > 0 And Val(Mid(m_cfAssistito, 1, 1)) = 0 Then
                     CDAEstrazione.Root.Add(cda_recordTargetSTP(m_cfAssistito, m_AssNome, m_AssCognome, m_AssIndirizzo, m_AssCitta, m_AssGenere, m_AssDataNascita))
