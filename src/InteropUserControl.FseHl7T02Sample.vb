@@ -1,7 +1,6 @@
 Imports System
 Imports System.ServiceModel
 Imports System.Security.Cryptography.X509Certificates
-Imports ZennoVo.InteropUserControl.ZALRAZO
 Imports System.Security.Cryptography
 Imports System.IO.Compression
 Imports System.Xml.Linq

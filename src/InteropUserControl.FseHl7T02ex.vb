@@ -10,7 +10,6 @@ Imports System.Security.Cryptography.Xml
 Imports System.Net.Security
 Imports System.Xml.Linq
 Imports System.Security.Principal
-Imports Microsoft.InteropFormTools
 
 #End Region
 

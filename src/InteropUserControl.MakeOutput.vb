@@ -1,5 +1,4 @@
 Imports System.IO
-Imports Microsoft.InteropFormTools
 Imports System.Xml
 Imports System.Xml.Linq
 Imports System.Xml.XPath

@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.Security.Cryptography
-Imports Microsoft.InteropFormTools
 Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic
 Imports System.ServiceModel

@@ -8,7 +8,6 @@ Imports System.Security.Cryptography
 Imports System.Runtime.InteropServices
 Imports System.ServiceModel
 Imports System.ServiceModel.Channels
-Imports ZennoVo.noOp
 
 
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
